@@ -11,6 +11,9 @@ Public Class f_mdi
         InitializeComponent()
 
         'InitializeComponent() 呼び出しの後で初期化を追加します。
+        Dim menu As New f_menu()
+        menu.MdiParent = Me
+        menu.Show()
         Dim wf_mdi As New wf_top()
         ' Must follow InitializeComponent, which sets IsMdiContainer; assigning MdiParent to a
         ' form that is not an MDI container throws.

@@ -10,6 +10,13 @@ Public Class wf_place
 
     Dim db As New c_dbinfo
 
+    Public Sub New()
+        MyBase.New()
+
+        InitializeComponent()
+
+    End Sub
+
     Private Sub wf_place_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '---------------------------------------------
         ' フォームロード時の処理
