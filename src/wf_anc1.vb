@@ -10,7 +10,7 @@ Public Class wf_anc1
     Protected WithEvents BtnDelRow As New Button
     Protected WithEvents BtnUpd As New Button
     Protected WithEvents BtnClose As New Button
-    Private delflg As Boolean
+    Private del_flg As Boolean
 
     Public Sub New()
         MyBase.New()
@@ -40,12 +40,12 @@ Public Class wf_anc1
 
     ''' <summary>直前の行削除で行を消したかどうかを記録する。</summary>
     Public Sub SetDelFlg(ByVal flg As Boolean)
-        Me.delflg = flg
+        Me.del_flg = flg
     End Sub
 
     Public ReadOnly Property DelFlg() As Boolean
         Get
-            Return Me.delflg
+            Return Me.del_flg
         End Get
     End Property
 

@@ -1,0 +1,112 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Helpers for driving the program's forms under Mono and Xvfb.</summary>
+Public Module Ui
+    ''' <summary>Lets the forms handle their pending messages for a while.</summary>
+    Public Sub Pump(Optional ByVal ms As Integer = 200)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Now < until
+    End Sub
+
+    ''' <summary>Calls a private member of the program (event handlers, taiken).</summary>
+    Public Function CallPrivate(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Dim t As Type = If(TypeOf target Is Type, DirectCast(target, Type), target.GetType)
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+        Do
+            Dim m As MethodInfo = t.GetMethod(name, flags Or BindingFlags.DeclaredOnly)
+            If m IsNot Nothing Then Return m.Invoke(If(TypeOf target Is Type, Nothing, target), args)
+            t = t.BaseType
+        Loop While t IsNot Nothing
+        Throw New MissingMethodException(name)
+    End Function
+
+    ''' <summary>Clicks a button of a form by its field name.</summary>
+    Public Sub Click(ByVal form As Object, ByVal button As String)
+        Dim f As FieldInfo = Nothing
+        Dim t As Type = form.GetType
+        Do While f Is Nothing AndAlso t IsNot Nothing
+            f = t.GetField("_" & button, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
+            If f Is Nothing Then f = t.GetField(button, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
+            t = t.BaseType
+        Loop
+        DirectCast(f.GetValue(form), Button).PerformClick()
+        Pump(50)
+    End Sub
+
+    ''' <summary>Makes diary.mdb beside the program new and empty from its schema.</summary>
+    Public Sub FreshDb()
+        Dim dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
+        Dim db As String = IO.Path.Combine(dir, "diary.mdb")
+        If IO.File.Exists(db) Then IO.File.Delete(db)
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & db)
+            cn.Open()
+            Using cmd As Mono.Data.Sqlite.SqliteCommand = cn.CreateCommand()
+                cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(dir, "diary.sql"))
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+End Module
+
+''' <summary>
+''' Answers the program's message boxes and file dialogs while a test runs: records each
+''' message, clicks the queued answer (else the first button), and types the queued path into a
+''' file dialog (else cancels it).
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+
+    Private WithEvents tm As New Timer With {.Interval = 50}
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Files As New Queue(Of String)
+
+    Public Sub New()
+        tm.Start()
+    End Sub
+
+    Private Shared Function Field(ByVal o As Object, ByVal name As String) As Object
+        Dim t As Type = o.GetType
+        Do
+            Dim f As FieldInfo = t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+            If f IsNot Nothing Then Return f.GetValue(o)
+            t = t.BaseType
+        Loop While t IsNot Nothing
+        Return Nothing
+    End Function
+
+    Private Sub tm_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tm.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible Then Continue For
+            Select Case f.GetType.Name
+                Case "MessageBoxForm"
+                    Messages.Add(CStr(Field(f, "msgbox_text")))
+                    If Answers.Count > 0 Then
+                        f.DialogResult = Answers.Dequeue()
+                    Else
+                        DirectCast(Field(f, "buttons"), Button())(0).PerformClick()
+                    End If
+                Case "DialogForm"
+                    Dim dlg As Object = Field(f, "owner")
+                    If TypeOf dlg Is FileDialog Then
+                        If Files.Count > 0 Then
+                            DirectCast(Field(dlg, "fileNameComboBox"), ComboBox).Text = Files.Dequeue()
+                            DirectCast(Field(dlg, "openSaveButton"), Button).PerformClick()
+                        Else
+                            DirectCast(Field(dlg, "cancelButton"), Button).PerformClick()
+                        End If
+                    End If
+            End Select
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tm.Stop()
+        tm.Dispose()
+    End Sub
+End Class
