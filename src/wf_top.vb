@@ -360,6 +360,8 @@ Public Class wf_top
     End Sub
 
     Private Sub wf_top_active(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+        ' Mono raises Activated for an MDI child as its handle is made, before Load has readied db.
+        If Me.originalsql Is Nothing Then Exit Sub
         Me.FpSpread2_Sheet1.Columns.Get(4).Visible = True
         Me.FpSpread2_Sheet1.Columns.Get(5).Visible = False
         Me.FpSpread2_Sheet1.Columns.Get(6).Visible = True
