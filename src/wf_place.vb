@@ -73,6 +73,9 @@ Public Class wf_place
 
             '--確定
             Ds_place.AcceptChanges()
+            '--採番されたコードを読み直す
+            Ds_place.Clear()
+            DbAdapter.Fill(Ds_place)
 
             '--更新が終了したら、その値を反映
             FpSpread1.ActiveSheet.GetDataView(True)

@@ -49,6 +49,9 @@ Public Class wf_weather
         Try
             Me.DbAdapter.Update(Me.Ds_weather)
             Me.Ds_weather.AcceptChanges()
+            ' 採番されたコードを読み直す
+            Me.Ds_weather.Clear()
+            Me.DbAdapter.Fill(Me.Ds_weather)
             ' GetDataView(True) rebinds the sheet, so column 0 is locked again afterwards.
             Me.FpSpread1.ActiveSheet.GetDataView(True)
 
