@@ -294,7 +294,7 @@ Namespace FarPoint.Win.Spread
                     For c As Integer = 0 To ncol - 1
                         gr.Cells.Add(MakeCell(sh.CellTypeAt(r, c)))
                     Next
-                    gr.Height = Math.Max(3, CInt(sh.Rows(r).Height))
+                    gr.Height = Math.Max(MinRowHeight(sh, r), CInt(sh.Rows(r).Height))
                     list.Add(gr)
                 Next
                 If list.Count > 0 Then _grid.Rows.AddRange(list.ToArray())
@@ -316,6 +316,15 @@ Namespace FarPoint.Win.Spread
                 _grid.Invalidate()
             End Try
         End Sub
+
+        ''' <summary>Mono's grid draws no text in a row lower than its font's line, so such a row is made just high enough.</summary>
+        Private Function MinRowHeight(ByVal sh As SheetView, ByVal r As Integer) As Integer
+            Dim h As Integer = 3
+            For c As Integer = 0 To sh.ColumnCount - 1
+                If sh.Columns(c).Visible Then h = Math.Max(h, If(sh.FontAt(r, c), _grid.Font).Height + 6)
+            Next
+            Return h
+        End Function
 
         Private Shared Function MakeCell(ByVal ct As CT.BaseCellType) As DataGridViewCell
             If TypeOf ct Is CT.ButtonCellType Then Return New DataGridViewButtonCell()
