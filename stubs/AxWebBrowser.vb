@@ -132,8 +132,7 @@ Namespace AxSHDocVw
             If PostText <> "" Then
                 text &= vbCrLf & vbCrLf & "送信データ:" & vbCrLf & PostText.Replace("&", vbCrLf)
             End If
-            TextRenderer.DrawText(e.Graphics, text, Me.Font, New Rectangle(8, 8, Math.Max(1, Width - 16), Math.Max(1, Height - 16)), _
-                                  Color.Black, TextFormatFlags.WordBreak Or TextFormatFlags.Left Or TextFormatFlags.Top)
+            e.Graphics.DrawString(text, Me.Font, Brushes.Black, New RectangleF(8, 8, Math.Max(1, Width - 16), Math.Max(1, Height - 16)))
         End Sub
 
     End Class

@@ -203,7 +203,7 @@ Namespace SoftwareFX.ChartFX.Lite
                 Dim yOf = Function(v As Double) CSng(plot.Bottom - plot.Height * (v - lo) / (hi - lo))
 
                 ' Point labels are thinned so they do not overlap.
-                Dim every As Integer = Math.Max(1, CInt(Math.Ceiling(n * 70 / Math.Max(1, plot.Width))))
+                Dim every As Integer = Math.Max(1, CInt(Math.Ceiling(n * 90 / Math.Max(1, plot.Width))))
                 For p As Integer = 0 To n - 1 Step every
                     g.DrawString(Legend(p), font, Brushes.Black, xOf(p) - 30, plot.Bottom + 2)
                 Next

@@ -356,7 +356,7 @@ Namespace FarPoint.Win.Spread
                 Dim bc As Color = DirectCast(ct, CT.ButtonCellType).ButtonColor
                 If Not bc.IsEmpty Then
                     st.BackColor = bc
-                    DirectCast(gc, DataGridViewButtonCell).FlatStyle = FlatStyle.Popup
+                    DirectCast(gc, DataGridViewButtonCell).FlatStyle = FlatStyle.Flat
                 End If
             End If
         End Sub

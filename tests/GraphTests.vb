@@ -1,0 +1,107 @@
+Imports FarPoint.Win.Spread
+
+''' <summary>Data and screens shared by the graph and web tests.</summary>
+Public Module GraphData
+    Public Sub Sql(ByVal text As String, ParamArray args() As Object)
+        Dim dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(dir, "diary.mdb"))
+            cn.Open()
+            Using cmd As Mono.Data.Sqlite.SqliteCommand = cn.CreateCommand()
+                cmd.CommandText = text
+                For i As Integer = 0 To args.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, args(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>Opens the main window and clicks a button of its menu; returns the ondoglaph it opens.</summary>
+    Public Function OpenGraph(ByVal mdi As farm_diary.f_mdi, ByVal button As String) As farm_diary.ondoglaph
+        mdi.Show()
+        Pump()
+        Click(mdi.MdiChildren.OfType(Of farm_diary.wf_top).Single(), button)
+        Pump()
+        Return mdi.MdiChildren.OfType(Of farm_diary.ondoglaph).Single()
+    End Function
+End Module
+
+Public Class GraphTests
+    Private Shared Sub Entry(ByVal d As Date, ByVal place As Integer, ByVal max As Double, ByVal min As Double, ByVal sun As Object)
+        Sql("insert into t_diary (diary_dt, place_cd, weather_cd, kion_max, kion_min, sitsudo) values (@p0, @p1, 0, @p2, @p3, @p4)",
+            d.ToString("yyyy-MM-dd HH:mm:ss"), place, max, min, sun)
+    End Sub
+
+    Private Shared Sub ChooseField(ByVal g As farm_diary.ondoglaph, ByVal row As Integer)
+        CallPrivate(g.FpSpread1.Controls.OfType(Of DataGridView).Single(), "OnCellClick", New DataGridViewCellEventArgs(0, row))
+        Pump(50)
+    End Sub
+
+    <Fact>
+    Public Sub A_fields_entries_in_the_range_fill_the_table_and_the_chart()
+        FreshDb()
+        Dim first As Date = New Date(Today.Year, Today.Month, 1)
+        Sql("insert into m_place (place_cd, place_name) values (1, '畑'), (2, '田')")
+        Entry(first.AddDays(-1), 1, 15, 5, 2)
+        Entry(first, 1, 20, 10, DBNull.Value)
+        Entry(first.AddMonths(1).AddDays(-1), 1, 22, 12, 6)
+        Entry(first.AddMonths(1), 1, 30, 20, 9)
+        Entry(first.AddDays(3), 2, 40, 30, 9)
+        Dim mdi As New farm_diary.f_mdi
+        Try
+            Dim g As farm_diary.ondoglaph = OpenGraph(mdi, "b_kion_glph")
+            Assert.Equal({"畑", "田"}, {g.FpSpread1_Sheet1.Cells(0, 0).Text, g.FpSpread1_Sheet1.Cells(1, 0).Text})
+
+            ChooseField(g, 0)
+            Dim cells As FarPoint.Win.Spread.CellType.ButtonCellType = g.FpSpread1_Sheet1.Cells(0, 0).CellType
+            Assert.Equal(Color.FromArgb(224, 238, 238).ToArgb, cells.ButtonColor.ToArgb)
+            Assert.Equal(2, g.FpSpread2_Sheet1.RowCount)
+            Assert.Equal("22", g.FpSpread2_Sheet1.Cells(1, 1).Text)
+            Assert.Equal("", g.FpSpread2_Sheet1.Cells(0, 3).Text)
+            Assert.True(Double.IsNaN(g.Chart1.Value(0, 0)))
+            Assert.Equal({20.0, 10.0, 6.0, 22.0, 12.0}, {g.Chart1.Value(1, 0), g.Chart1.Value(2, 0), g.Chart1.Value(0, 1), g.Chart1.Value(1, 1), g.Chart1.Value(2, 1)})
+            Assert.Equal(first.ToString("yyyy/MM/dd"), g.Chart1.Legend(0))
+            Assert.Equal({"日照時間", "最高気温", "最低気温"}, {g.Chart1.SerLeg(0), g.Chart1.SerLeg(1), g.Chart1.SerLeg(2)})
+
+            ' A wider range from the month before; the chart keeps no point of the earlier query.
+            g.FpSpread3_Sheet1.Cells(0, 1).Text = first.AddDays(-1).Year.ToString
+            g.FpSpread3_Sheet1.Cells(0, 3).Text = first.AddDays(-1).Month.ToString
+            CallPrivate(g, "FpSpread3_ComboCloseUp", g.FpSpread3, New EditorNotifyEventArgs(g.FpSpread3, 0, 3))
+            Assert.Equal(3, g.FpSpread2_Sheet1.RowCount)
+            Assert.Equal({15.0, 20.0, 22.0}, {g.Chart1.Value(1, 0), g.Chart1.Value(1, 1), g.Chart1.Value(1, 2)})
+            Assert.True(Double.IsNaN(g.Chart1.Value(1, 3)))
+
+            ChooseField(g, 1)
+            Assert.Equal(1, g.FpSpread2_Sheet1.RowCount)
+            Assert.Equal(Color.FromKnownColor(KnownColor.Control).ToArgb, cells.ButtonColor.ToArgb)
+        Finally
+            mdi.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Export_saves_the_table_as_csv_and_ignores_other_extensions()
+        FreshDb()
+        Sql("insert into m_place (place_cd, place_name) values (1, '畑')")
+        Entry(Today, 1, 21.5, 9, 4)
+        Dim csv As String = IO.Path.Combine(IO.Path.GetTempPath(), "ondo_test.csv")
+        Dim upper As String = IO.Path.Combine(IO.Path.GetTempPath(), "ondo_test2.CSV")
+        IO.File.Delete(csv)
+        IO.File.Delete(upper)
+        Dim mdi As New farm_diary.f_mdi
+        Try
+            Dim g As farm_diary.ondoglaph = OpenGraph(mdi, "b_kion_glph")
+            ChooseField(g, 0)
+            Using d As New Dialogs
+                d.Files.Enqueue(csv)
+                Click(g, "Button1")
+                d.Files.Enqueue(upper)
+                Click(g, "Button1")
+            End Using
+            Assert.Equal(Today.ToString("yyyy/MM/dd") & ",21.5,9,4", IO.File.ReadAllText(csv).Trim())
+            Assert.False(IO.File.Exists(upper))
+        Finally
+            mdi.Close()
+        End Try
+    End Sub
+End Class
