@@ -255,6 +255,9 @@ Namespace FarPoint.Win.Spread
             Dim sh As SheetView = ActiveSheet
             If _grid.IsCurrentCellInEditMode Then _grid.EndEdit()
             If sh IsNot Nothing Then sh.Sync()
+            ' Under Mono a combo cell's first edit creates the form's BindingContext, which rebinds
+            ' the grid and ends that edit; creating it here first avoids that.
+            Dim bc As BindingContext = _grid.BindingContext
             _dirty = False
             _rendering = True
             Try
@@ -344,7 +347,11 @@ Namespace FarPoint.Win.Spread
             gc.ReadOnly = sh.LockedAt(r, c)
             Dim st As DataGridViewCellStyle = gc.Style
             Dim f As Font = sh.FontAt(r, c)
-            If f IsNot Nothing Then st.Font = f
+            If f IsNot Nothing Then
+                st.Font = f
+                ' Mono draws no text in a cell lower than its font, so the row grows to fit it.
+                If gc.OwningRow.Height < f.Height + 6 Then gc.OwningRow.Height = f.Height + 6
+            End If
             Dim back As Color = sh.BackColorAt(r, c)
             If Not back.IsEmpty Then st.BackColor = back
             Dim fore As Color = sh.ForeColorAt(r, c)
@@ -356,7 +363,9 @@ Namespace FarPoint.Win.Spread
                 Dim bc As Color = DirectCast(ct, CT.ButtonCellType).ButtonColor
                 If Not bc.IsEmpty Then
                     st.BackColor = bc
-                    DirectCast(gc, DataGridViewButtonCell).FlatStyle = FlatStyle.Popup
+                    st.SelectionBackColor = bc
+                    st.SelectionForeColor = If(fore.IsEmpty, SystemColors.ControlText, fore)
+                    DirectCast(gc, DataGridViewButtonCell).FlatStyle = FlatStyle.Flat
                 End If
             End If
         End Sub
@@ -460,10 +469,13 @@ Namespace FarPoint.Win.Spread
             Dim hdr As SheetColumnHeader = sh.ColumnHeader
             Dim n As Integer = hdr.RowCount
             Dim ncol As Integer = _grid.ColumnCount
-            Dim border As Integer = If(_grid.BorderStyle = BorderStyle.None, 0, 1)
+            Dim border As Integer = If(_grid.BorderStyle = BorderStyle.None, 0, If(_grid.BorderStyle = BorderStyle.Fixed3D, 2, 1))
             Dim x0 As Integer = border + If(_grid.RowHeadersVisible, _grid.RowHeadersWidth, 0)
             Dim lefts(ncol) As Integer
-            Dim x As Integer = x0 - _grid.HorizontalScrollingOffset
+            Dim x As Integer = x0 - Math.Max(0, _grid.FirstDisplayedScrollingColumnHiddenWidth)
+            For c As Integer = 0 To _grid.FirstDisplayedScrollingColumnIndex - 1
+                If _grid.Columns(c).Visible Then x -= _grid.Columns(c).Width
+            Next
             For c As Integer = 0 To ncol - 1
                 lefts(c) = x
                 If _grid.Columns(c).Visible Then x += _grid.Columns(c).Width
@@ -515,9 +527,10 @@ Namespace FarPoint.Win.Spread
             If Not _grid.RowHeadersVisible Then Return
             Dim st As DataGridViewCellStyle = _grid.RowHeadersDefaultCellStyle
             Dim rect As New Rectangle(e.RowBounds.Left, e.RowBounds.Top, _grid.RowHeadersWidth, e.RowBounds.Height)
-            Using fmt As New StringFormat(), b As New SolidBrush(If(st.ForeColor.IsEmpty, SystemColors.ControlText, st.ForeColor))
+            Using fmt As New StringFormat(), b As New SolidBrush(If(st.ForeColor.IsEmpty, SystemColors.ControlText, st.ForeColor)), bb As New SolidBrush(If(st.BackColor.IsEmpty, SystemColors.Control, st.BackColor))
                 fmt.Alignment = StringAlignment.Center
                 fmt.LineAlignment = StringAlignment.Center
+                e.Graphics.FillRectangle(bb, rect.X + 1, rect.Y + 1, rect.Width - 2, rect.Height - 2)
                 e.Graphics.DrawString((e.RowIndex + 1).ToString(), If(st.Font, _grid.Font), b, rect, fmt)
             End Using
         End Sub
@@ -536,7 +549,11 @@ Namespace FarPoint.Win.Spread
             Dim sh As SheetView = ActiveSheet
             If _rendering OrElse sh Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             sh.SetActiveFromView(e.RowIndex, e.ColumnIndex)
-            Dim isButton As Boolean = TypeOf sh.CellTypeAt(e.RowIndex, e.ColumnIndex) Is CT.ButtonCellType
+            Dim ct As CT.BaseCellType = sh.CellTypeAt(e.RowIndex, e.ColumnIndex)
+            Dim isButton As Boolean = TypeOf ct Is CT.ButtonCellType
+            If TypeOf ct Is CT.ComboBoxCellType AndAlso Not _grid.IsCurrentCellInEditMode AndAlso _grid.BeginEdit(False) AndAlso _combo IsNot Nothing Then
+                _combo.DroppedDown = True
+            End If
             RaiseEvent CellClick(Me, New CellClickEventArgs(Me, e.RowIndex, e.ColumnIndex))
             If isButton Then RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(Me, e.RowIndex, e.ColumnIndex))
             UpdateAll()
@@ -555,19 +572,31 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub _grid_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles _grid.EditingControlShowing
-            If _combo IsNot Nothing Then RemoveHandler _combo.SelectionChangeCommitted, AddressOf ComboCommitted
+            If _combo IsNot Nothing Then
+                RemoveHandler _combo.SelectionChangeCommitted, AddressOf ComboCommitted
+                RemoveHandler _combo.DropDownClosed, AddressOf ComboClosed
+            End If
             _combo = TryCast(e.Control, ComboBox)
-            If _combo IsNot Nothing Then AddHandler _combo.SelectionChangeCommitted, AddressOf ComboCommitted
+            If _combo IsNot Nothing Then
+                AddHandler _combo.SelectionChangeCommitted, AddressOf ComboCommitted
+                AddHandler _combo.DropDownClosed, AddressOf ComboClosed
+            End If
         End Sub
 
-        ''' <summary>A choice made in a combo cell: the model takes it, then ComboCloseUp is raised.</summary>
+        ''' <summary>The model takes the item chosen in a combo cell's list.</summary>
         Private Sub ComboCommitted(ByVal sender As Object, ByVal e As EventArgs)
             Dim sh As SheetView = ActiveSheet
             Dim cc As DataGridViewCell = _grid.CurrentCell
-            If sh Is Nothing OrElse cc Is Nothing OrElse _dirty Then Return
             Dim cb As ComboBox = DirectCast(sender, ComboBox)
-            If cb.SelectedIndex < 0 Then Return
+            If sh Is Nothing OrElse cc Is Nothing OrElse _dirty OrElse cb.SelectedIndex < 0 Then Return
             sh.Cells(cc.RowIndex, cc.ColumnIndex).Text = CStr(cb.SelectedItem)
+        End Sub
+
+        ''' <summary>The list closed: the choice (made by mouse or keys) goes to the model, then ComboCloseUp.</summary>
+        Private Sub ComboClosed(ByVal sender As Object, ByVal e As EventArgs)
+            Dim cc As DataGridViewCell = _grid.CurrentCell
+            If cc Is Nothing OrElse ActiveSheet Is Nothing OrElse _dirty Then Return
+            ComboCommitted(sender, e)
             RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(Me, cc.RowIndex, cc.ColumnIndex))
         End Sub
 
