@@ -104,7 +104,7 @@ Namespace FarPoint.Win.Spread
                 For c As Integer = 0 To sh.ColumnCount - 1
                     Dim ct As CT.BaseCellType = sh.CellTypeAt(r, c)
                     Dim v As Object = sh.CellAt(r, c).Value
-                    If TypeOf ct Is CT.ButtonCellType OrElse TypeOf ct Is CT.ComboBoxCellType Then v = sh.ShownText(r, c)
+                    If TypeOf ct Is CT.ComboBoxCellType Then v = sh.ShownText(r, c)
                     If v Is Nothing OrElse IsDBNull(v) Then Continue For
                     Dim xc As ICell = xr.CreateCell(c)
                     If TypeOf v Is Date Then

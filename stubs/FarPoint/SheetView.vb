@@ -8,18 +8,15 @@ Imports CT = FarPoint.Win.Spread.CellType
 
 Namespace FarPoint.Win.Spread
 
+    ''' <summary>A column. Style settings are plain values read when the sheet is drawn; a change
+    ''' of cell type, lock or visibility redraws the sheet.</summary>
     Public Class Column
         Private ReadOnly _sheet As SheetView
         Friend Index As Integer
         Private _cellType As CT.BaseCellType
-        Private _dataField As String = ""
-        Private _font As Font
         Private _label As String = ""
         Private _locked As Boolean
         Private _visible As Boolean = True
-        Private _width As Single = 60
-        Private _hAlign As CellHorizontalAlignment = CellHorizontalAlignment.General
-        Private _vAlign As CellVerticalAlignment = CellVerticalAlignment.General
 
         Friend Sub New(ByVal sheet As SheetView, ByVal index As Integer)
             _sheet = sheet
@@ -31,6 +28,11 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Public Property Resizable As Boolean = True
+        Public Property DataField As String = ""
+        Public Property Font As Font
+        Public Property Width As Single = 60
+        Public Property HorizontalAlignment As CellHorizontalAlignment = CellHorizontalAlignment.General
+        Public Property VerticalAlignment As CellVerticalAlignment = CellVerticalAlignment.General
 
         Public Property CellType() As CT.BaseCellType
             Get
@@ -38,26 +40,6 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(ByVal value As CT.BaseCellType)
                 _cellType = value
-                Changed()
-            End Set
-        End Property
-
-        Public Property DataField() As String
-            Get
-                Return _dataField
-            End Get
-            Set(ByVal value As String)
-                _dataField = If(value, "")
-                Changed()
-            End Set
-        End Property
-
-        Public Property Font() As Font
-            Get
-                Return _font
-            End Get
-            Set(ByVal value As Font)
-                _font = value
                 Changed()
             End Set
         End Property
@@ -96,36 +78,6 @@ Namespace FarPoint.Win.Spread
                 Changed()
             End Set
         End Property
-
-        Public Property Width() As Single
-            Get
-                Return _width
-            End Get
-            Set(ByVal value As Single)
-                _width = value
-                Changed()
-            End Set
-        End Property
-
-        Public Property HorizontalAlignment() As CellHorizontalAlignment
-            Get
-                Return _hAlign
-            End Get
-            Set(ByVal value As CellHorizontalAlignment)
-                _hAlign = value
-                Changed()
-            End Set
-        End Property
-
-        Public Property VerticalAlignment() As CellVerticalAlignment
-            Get
-                Return _vAlign
-            End Get
-            Set(ByVal value As CellVerticalAlignment)
-                _vAlign = value
-                Changed()
-            End Set
-        End Property
     End Class
 
     Public Class Row
@@ -134,8 +86,6 @@ Namespace FarPoint.Win.Spread
         Friend ReadOnly CellMap As New Dictionary(Of Integer, Cell)
         Private ReadOnly _isDefault As Boolean
         Private _height As Single = -1
-        Private _font As Font
-        Private _vAlign As CellVerticalAlignment = CellVerticalAlignment.General
 
         Friend Sub New(ByVal sheet As SheetView, ByVal dataRow As DataRow, Optional ByVal isDefault As Boolean = False)
             Me.Sheet = sheet
@@ -143,9 +93,8 @@ Namespace FarPoint.Win.Spread
             _isDefault = isDefault
         End Sub
 
-        Private Sub Changed()
-            If Sheet IsNot Nothing Then Sheet.Changed(True)
-        End Sub
+        Public Property Font As Font
+        Public Property VerticalAlignment As CellVerticalAlignment = CellVerticalAlignment.General
 
         Public Property Height() As Single
             Get
@@ -155,27 +104,7 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(ByVal value As Single)
                 _height = value
-                Changed()
-            End Set
-        End Property
-
-        Public Property Font() As Font
-            Get
-                Return _font
-            End Get
-            Set(ByVal value As Font)
-                _font = value
-                Changed()
-            End Set
-        End Property
-
-        Public Property VerticalAlignment() As CellVerticalAlignment
-            Get
-                Return _vAlign
-            End Get
-            Set(ByVal value As CellVerticalAlignment)
-                _vAlign = value
-                Changed()
+                If Sheet IsNot Nothing Then Sheet.Changed(True)
             End Set
         End Property
     End Class
@@ -185,12 +114,7 @@ Namespace FarPoint.Win.Spread
         Private ReadOnly _col As Integer
         Private _value As Object
         Private _cellType As CT.BaseCellType
-        Friend LockedValue As Boolean?
-        Private _backColor As Color = Color.Empty
-        Private _foreColor As Color = Color.Empty
-        Private _font As Font
-        Private _hAlign As CellHorizontalAlignment = CellHorizontalAlignment.General
-        Private _vAlign As CellVerticalAlignment = CellVerticalAlignment.General
+        Private _locked As Boolean?
 
         ''' <summary>row is Nothing for a cell outside the sheet: it holds its value but nothing shows it.</summary>
         Friend Sub New(ByVal row As Row, ByVal column As Integer)
@@ -203,6 +127,11 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Public Property ParseFormatString As String = ""
+        Public Property BackColor As Color = Color.Empty
+        Public Property ForeColor As Color = Color.Empty
+        Public Property Font As Font
+        Public Property HorizontalAlignment As CellHorizontalAlignment = CellHorizontalAlignment.General
+        Public Property VerticalAlignment As CellVerticalAlignment = CellVerticalAlignment.General
 
         Public Property CellType() As CT.BaseCellType
             Get
@@ -214,64 +143,15 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
+        ''' <summary>The cell's own lock, else its column's.</summary>
         Public Property Locked() As Boolean
             Get
-                If LockedValue.HasValue Then Return LockedValue.Value
+                If _locked.HasValue Then Return _locked.Value
                 If _row IsNot Nothing AndAlso _row.Sheet IsNot Nothing AndAlso _col < _row.Sheet.ColumnCount Then Return _row.Sheet.Columns(_col).Locked
                 Return False
             End Get
             Set(ByVal value As Boolean)
-                LockedValue = value
-                Changed(False)
-            End Set
-        End Property
-
-        Public Property BackColor() As Color
-            Get
-                Return _backColor
-            End Get
-            Set(ByVal value As Color)
-                _backColor = value
-                Changed(False)
-            End Set
-        End Property
-
-        Public Property ForeColor() As Color
-            Get
-                Return _foreColor
-            End Get
-            Set(ByVal value As Color)
-                _foreColor = value
-                Changed(False)
-            End Set
-        End Property
-
-        Public Property Font() As Font
-            Get
-                Return _font
-            End Get
-            Set(ByVal value As Font)
-                _font = value
-                Changed(False)
-            End Set
-        End Property
-
-        Public Property HorizontalAlignment() As CellHorizontalAlignment
-            Get
-                Return _hAlign
-            End Get
-            Set(ByVal value As CellHorizontalAlignment)
-                _hAlign = value
-                Changed(False)
-            End Set
-        End Property
-
-        Public Property VerticalAlignment() As CellVerticalAlignment
-            Get
-                Return _vAlign
-            End Get
-            Set(ByVal value As CellVerticalAlignment)
-                _vAlign = value
+                _locked = value
                 Changed(False)
             End Set
         End Property
@@ -337,7 +217,7 @@ Namespace FarPoint.Win.Spread
         Private ReadOnly _list As List(Of Column)
         Private ReadOnly _default As Column
 
-        Friend Sub New(ByVal sheet As SheetView, ByVal list As List(Of Column))
+        Friend Sub New(ByVal list As List(Of Column))
             _list = list
             _default = New Column(Nothing, -1)
         End Sub
@@ -451,7 +331,7 @@ Namespace FarPoint.Win.Spread
     Public Class SheetRowHeader
         Public Property ColumnCount As Integer = 1
         Public Property Visible As Boolean = True
-        Public ReadOnly Property Columns As New ColumnCollection(Nothing, New List(Of Column))
+        Public ReadOnly Property Columns As New ColumnCollection(New List(Of Column))
         Public ReadOnly Property DefaultStyle As New StyleInfo
     End Class
 
@@ -528,7 +408,7 @@ Namespace FarPoint.Win.Spread
             _member = ""
             _columns = New List(Of Column)
             _rows = New List(Of Row)
-            _columnCollection = New ColumnCollection(Me, _columns)
+            _columnCollection = New ColumnCollection(_columns)
             _rowCollection = New RowCollection(Me)
             _cellCollection = New CellCollection(Me)
             _columnHeader = New SheetColumnHeader
