@@ -327,7 +327,9 @@ Namespace FarPoint.Win.Spread
                 cb.Items.AddRange(DirectCast(ct, CT.ComboBoxCellType).Items)
                 Return cb
             End If
-            Return New DataGridViewTextBoxCell()
+            Dim tb As New DataGridViewTextBoxCell()
+            If TypeOf ct Is CT.TextCellType Then tb.MaxInputLength = Math.Max(1, DirectCast(ct, CT.TextCellType).MaxLength)
+            Return tb
         End Function
 
         ''' <summary>Shows one cell's value, lock and style from the model.</summary>

@@ -200,6 +200,8 @@ Namespace FarPoint.Win.Spread
                 Dim combo As CT.ComboBoxCellType = TryCast(EffectiveCellType(), CT.ComboBoxCellType)
                 If combo IsNot Nothing AndAlso combo.EditorValue = CT.EditorValue.Index Then
                     Me.Value = Array.IndexOf(combo.Items, value)
+                ElseIf TypeOf EffectiveCellType() Is CT.DateTimeCellType AndAlso IsDate(value) Then
+                    Me.Value = CDate(value)
                 Else
                     Me.Value = value
                 End If
