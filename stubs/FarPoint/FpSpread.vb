@@ -97,6 +97,24 @@ Namespace FarPoint.Win.Spread
             _owner.PaintColumnHeader(e.Graphics)
         End Sub
 
+        ''' <summary>Single-line text is clipped at the cell's edge, not cut with an ellipsis.</summary>
+        Protected Overrides Sub OnCellPainting(ByVal e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.CellStyle.WrapMode <> DataGridViewTriState.True AndAlso TypeOf Rows(e.RowIndex).Cells(e.ColumnIndex) Is DataGridViewTextBoxCell Then
+                e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
+                Dim selected As Boolean = (e.State And DataGridViewElementStates.Selected) <> 0
+                Dim fore As Color = If(selected, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor)
+                Dim a As String = e.CellStyle.Alignment.ToString()
+                Dim flags As TextFormatFlags = TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix Or TextFormatFlags.VerticalCenter
+                If a.EndsWith("Center") Then flags = flags Or TextFormatFlags.HorizontalCenter
+                If a.EndsWith("Right") Then flags = flags Or TextFormatFlags.Right
+                Dim rect As Rectangle = e.CellBounds
+                rect.Inflate(-1, 0)
+                TextRenderer.DrawText(e.Graphics, CStr(e.FormattedValue), e.CellStyle.Font, rect, fore, flags)
+                e.Handled = True
+            End If
+            MyBase.OnCellPainting(e)
+        End Sub
+
         Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
             If (keyData And Keys.KeyCode) = Keys.Enter AndAlso (keyData And Keys.Modifiers) = Keys.None AndAlso _owner.EnterKeyMovesToNextCell Then
                 _owner.MoveToNextCell()
