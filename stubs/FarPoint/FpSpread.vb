@@ -344,7 +344,11 @@ Namespace FarPoint.Win.Spread
             gc.ReadOnly = sh.LockedAt(r, c)
             Dim st As DataGridViewCellStyle = gc.Style
             Dim f As Font = sh.FontAt(r, c)
-            If f IsNot Nothing Then st.Font = f
+            If f IsNot Nothing Then
+                st.Font = f
+                ' Mono draws no text in a cell lower than its font, so the row grows to fit it.
+                If gc.OwningRow.Height < f.Height + 6 Then gc.OwningRow.Height = f.Height + 6
+            End If
             Dim back As Color = sh.BackColorAt(r, c)
             If Not back.IsEmpty Then st.BackColor = back
             Dim fore As Color = sh.ForeColorAt(r, c)
