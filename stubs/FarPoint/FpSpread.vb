@@ -255,6 +255,9 @@ Namespace FarPoint.Win.Spread
             Dim sh As SheetView = ActiveSheet
             If _grid.IsCurrentCellInEditMode Then _grid.EndEdit()
             If sh IsNot Nothing Then sh.Sync()
+            ' Under Mono a combo cell's first edit creates the form's BindingContext, which rebinds
+            ' the grid and ends that edit; creating it here first avoids that.
+            Dim bc As BindingContext = _grid.BindingContext
             _dirty = False
             _rendering = True
             Try
