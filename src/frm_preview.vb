@@ -119,6 +119,8 @@ Public Class frm_preview
 
         'プリンタドキュメントの設定
         PrintPreviewControl1.Document = pd
+        ' Setting Document does not render again under Mono.
+        PrintPreviewControl1.InvalidatePreview()
     End Sub
     Private Sub previouspage()
         If currentpage < 1 Then
@@ -143,6 +145,7 @@ Public Class frm_preview
 
         'プリンタドキュメントの設定
         PrintPreviewControl1.Document = pd
+        PrintPreviewControl1.InvalidatePreview()
 
     End Sub
     Private Sub lastpage()
@@ -165,6 +168,7 @@ Public Class frm_preview
 
         'プリンタドキュメントの設定
         PrintPreviewControl1.Document = pd
+        PrintPreviewControl1.InvalidatePreview()
 
     End Sub
     Private Sub firstpage()
@@ -185,6 +189,7 @@ Public Class frm_preview
 
         'プリンタドキュメントの設定
         PrintPreviewControl1.Document = pd
+        PrintPreviewControl1.InvalidatePreview()
     End Sub
 
     Private Sub cb_first_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_first.Click

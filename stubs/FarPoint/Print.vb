@@ -152,6 +152,7 @@ Namespace FarPoint.Win.Spread
         End Class
 
         Private Const PrintMargin As Single = 40
+        Private Const PrintZoom As Integer = 2
 
         Private Shared Function ParsePrintCodes(ByVal code As String, ByVal page As Integer, ByVal pageCount As Integer, ByVal baseFont As Font) As PrintLine
             Dim line As New PrintLine
@@ -320,15 +321,35 @@ Namespace FarPoint.Win.Spread
             Return lay
         End Function
 
+        ''' <summary>Graphics on bmp in 1/100 inch (pixels at 100 dpi, scaled by PrintZoom) where pages are measured
+        ''' and drawn: Mono's printer graphics misplace text, so a page goes onto a bitmap first.</summary>
+        Private Shared Function PageGraphics(ByVal bmp As Bitmap, ByVal rect As Rectangle) As Graphics
+            bmp.SetResolution(100, 100)
+            Dim pg As Graphics = Graphics.FromImage(bmp)
+            pg.PageUnit = GraphicsUnit.Pixel
+            pg.ScaleTransform(PrintZoom, PrintZoom)
+            pg.TranslateTransform(-rect.X, -rect.Y)
+            Return pg
+        End Function
+
         Public Function GetOwnerPrintPageCount(ByVal g As Graphics, ByVal rect As Rectangle, ByVal sheet As Integer) As Integer
             If sheet < 0 OrElse sheet >= _sheets.Count Then Return 0
-            Return PrintLayout(g, rect, _sheets(sheet)).PageStarts.Count
+            Using bmp As New Bitmap(1, 1), pg As Graphics = PageGraphics(bmp, rect)
+                Return PrintLayout(pg, rect, _sheets(sheet)).PageStarts.Count
+            End Using
         End Function
 
         ''' <summary>Draws page (1-based) of the sheet into rect.</summary>
         Public Sub OwnerPrintDraw(ByVal g As Graphics, ByVal rect As Rectangle, ByVal sheet As Integer, ByVal page As Integer)
             If sheet < 0 OrElse sheet >= _sheets.Count Then Return
-            Dim sh As SheetView = _sheets(sheet)
+            Using bmp As New Bitmap(Math.Max(1, rect.Width * PrintZoom), Math.Max(1, rect.Height * PrintZoom)), pg As Graphics = PageGraphics(bmp, rect)
+                pg.Clear(Color.White)
+                DrawPage(pg, rect, _sheets(sheet), page)
+                g.DrawImage(bmp, rect)
+            End Using
+        End Sub
+
+        Private Sub DrawPage(ByVal g As Graphics, ByVal rect As Rectangle, ByVal sh As SheetView, ByVal page As Integer)
             Dim lay As PageLayout = PrintLayout(g, rect, sh)
             Dim pages As Integer = lay.PageStarts.Count
             If page < 1 OrElse page > pages Then Return
