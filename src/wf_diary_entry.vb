@@ -175,13 +175,13 @@ Public Class wf_diary_entry
                 ' When there is no row, the panel is reset and shows the requested date and place
                 ' instead of keeping the previous day's values.
                 dtpa(i).Value = d(i)
-                cba(i).SelectedValue = placecd
+                cba(i).SelectedValue = CInt(placecd)
                 tba(i).Clear()
                 rtba(i).Clear()
                 tba_m(i).Text = ""
                 tba_n(i).Text = ""
                 tba_s(i).Text = ""
-                cba_w(i).SelectedValue = "000"
+                cba_w(i).SelectedValue = 0
                 cba_sa(i).Checked = False
                 cba_bo(i).Checked = False
             End If

@@ -25,6 +25,7 @@ Public Class wf_topsearch
     End Sub
 
     Private Sub hiduke1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles hiduke1.GotFocus
+        If dcol Is sender AndAlso MdsCalendar1.SelectedDate = sender.value Then Exit Sub
         dcol = sender
 
         RemoveHandler MdsCalendar1.DateClicked, AddressOf MdsCalendar1_DateClicked
@@ -35,6 +36,7 @@ Public Class wf_topsearch
     End Sub
 
     Private Sub hiduke2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles hiduke2.GotFocus
+        If dcol Is sender AndAlso MdsCalendar1.SelectedDate = sender.value Then Exit Sub
         dcol = sender
         RemoveHandler MdsCalendar1.DateClicked, AddressOf MdsCalendar1_DateClicked
         MdsCalendar1.SelectedDate = sender.value

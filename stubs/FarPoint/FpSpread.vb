@@ -240,6 +240,9 @@ Namespace FarPoint.Win.Spread
 
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
+            ' Mono makes the form's BindingContext when a combo cell first asks for it, and that rebinds the grid,
+            ' ending the edit that asked: it is made here instead.
+            If _grid.BindingContext Is Nothing Then Return
             If _dirty Then
                 _queued = False
                 ScheduleRender()
@@ -540,6 +543,8 @@ Namespace FarPoint.Win.Spread
             RaiseEvent CellClick(Me, New CellClickEventArgs(Me, e.RowIndex, e.ColumnIndex))
             If isButton Then RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(Me, e.RowIndex, e.ColumnIndex))
             UpdateAll()
+            ' A click on a combo cell opens its list, as in Spread.
+            If TypeOf sh.CellTypeAt(e.RowIndex, e.ColumnIndex) Is CT.ComboBoxCellType AndAlso Not _grid.CurrentCell.ReadOnly AndAlso _grid.BeginEdit(False) AndAlso _combo IsNot Nothing Then _combo.DroppedDown = True
         End Sub
 
         Private Sub _grid_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles _grid.CellValueChanged
