@@ -154,8 +154,9 @@ Public Class wf_top
                          " FROM ((t_diary LEFT JOIN m_weather ON t_diary.weather_cd = m_weather.weather_cd) LEFT JOIN c_diary_1ago ON (t_diary.place_cd = c_diary_1ago.place_cd) AND (t_diary.diary_dt = c_diary_1ago.diary_dt)) LEFT JOIN m_place ON t_diary.place_cd = m_place.place_cd "
         Me.sortsql = " ORDER BY t_diary.place_cd, t_diary.diary_dt "
         Call CreateSql()
-        ' Mono raises no Activated when an MDI child is made active again; the parent's MdiChildActivate does come.
-        If Me.IsMdiChild Then AddHandler Me.MdiParent.MdiChildActivate, Sub(s, ev) If Me.MdiParent IsNot Nothing AndAlso Me.MdiParent.ActiveMdiChild Is Me Then wf_top_active(Me, ev)
+        ' Mono raises Activated for an MDI child only once, so the list also refreshes as any other child comes or goes
+        ' (not for the preview, which shows this form's own grid).
+        If Me.IsMdiChild Then AddHandler Me.MdiParent.MdiChildActivate, Sub(s, ev) If Not Me.IsDisposed AndAlso Not TypeOf Me.MdiParent.ActiveMdiChild Is frm_preview Then wf_top_active(Me, ev)
 
     End Sub
 
