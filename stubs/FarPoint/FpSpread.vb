@@ -242,7 +242,7 @@ Namespace FarPoint.Win.Spread
             MyBase.OnHandleCreated(e)
             ' Mono makes the form's BindingContext when a combo cell first asks for it, and that rebinds the grid,
             ' ending the edit that asked: it is made here instead.
-            If _grid.BindingContext Is Nothing Then Return
+            _grid.BindingContext = _grid.BindingContext
             If _dirty Then
                 _queued = False
                 ScheduleRender()
