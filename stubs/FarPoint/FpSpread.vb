@@ -258,9 +258,6 @@ Namespace FarPoint.Win.Spread
 
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
             MyBase.OnHandleCreated(e)
-            ' Mono makes the form's BindingContext when a combo cell first asks for it, and that rebinds the grid,
-            ' ending the edit that asked: it is made here instead.
-            _grid.BindingContext = _grid.BindingContext
             If _dirty Then
                 _queued = False
                 ScheduleRender()
