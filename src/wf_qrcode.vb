@@ -55,7 +55,14 @@ Public Class wf_qrcode
         '-------------------------------------------
         ' RichTextBoxの書式付きテキストを保存
         '-------------------------------------------
-        qr_joho.SaveFile(file_y, RichTextBoxStreamType.RichText)
+        ' Mono's RichTextBox writes a non-ASCII character as \' and its whole hex code, which no
+        ' reader takes back (its own neither); each is written as \uN? instead.
+        Dim rtf As String = qr_joho.Rtf
+        For Each c As Char In qr_joho.Text.Where(Function(ch) AscW(ch) > 127)
+            Dim i As Integer = rtf.IndexOf("\'" & Hex(AscW(c)), StringComparison.Ordinal)
+            If i >= 0 Then rtf = rtf.Remove(i, 2 + Hex(AscW(c)).Length).Insert(i, "\u" & CShort(AscW(c) - If(AscW(c) > 32767, 65536, 0)) & "?")
+        Next
+        System.IO.File.WriteAllText(file_y, rtf)
         '-------------------------------------------
         ' 上書きの訊ねは不用と判断
         '-------------------------------------------
