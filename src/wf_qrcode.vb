@@ -56,7 +56,7 @@ Public Class wf_qrcode
         ' RichTextBoxの書式付きテキストを保存
         '-------------------------------------------
         ' Mono's RichTextBox writes a non-ASCII character as \' and its whole hex code, which no
-        ' reader takes back (its own neither); each is written as \uN? instead.
+        ' reader, Mono's own included, reads back; each is written as \uN? instead.
         Dim rtf As String = qr_joho.Rtf
         For Each c As Char In qr_joho.Text.Where(Function(ch) AscW(ch) > 127)
             Dim i As Integer = rtf.IndexOf("\'" & Hex(AscW(c)), StringComparison.Ordinal)
