@@ -1,33 +1,14 @@
-Imports Mono.Data.Sqlite
 
 ''' <summary>Test data written straight into diary.mdb beside the program.</summary>
 Public Module DiaryData
-    Public Function DbFile() As String
-        Return IO.Path.Combine(IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location), "diary.mdb")
-    End Function
-
-    ''' <summary>Runs sql with @p1, @p2... bound to args; dates are stored as the stand-in stores them.</summary>
-    Public Sub Exec(ByVal sql As String, ByVal ParamArray args() As Object)
-        Using cn As New SqliteConnection("Data Source=" & DbFile()), cmd As SqliteCommand = cn.CreateCommand()
-            cn.Open()
-            cmd.CommandText = sql
-            For i As Integer = 0 To args.Length - 1
-                Dim v As Object = args(i)
-                If TypeOf v Is Date Then v = CDate(v).ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                cmd.Parameters.Add(New SqliteParameter("@p" & (i + 1), v))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     ''' <summary>Fields トマト (1) and キュウリ (2), weather 晴れ (1).</summary>
     Public Sub Masters()
-        Exec("insert into m_place (place_cd, place_name) values (1, 'トマト'), (2, 'キュウリ')")
-        Exec("insert into m_weather (weather_cd, weather_name) values (1, '晴れ')")
+        Sql("insert into m_place (place_cd, place_name) values (1, 'トマト'), (2, 'キュウリ')")
+        Sql("insert into m_weather (weather_cd, weather_name) values (1, '晴れ')")
     End Sub
 
     Public Sub Entry(ByVal day As Date, ByVal place As Integer, ByVal title As String, ByVal kiji As String)
-        Exec("insert into t_diary (diary_dt, place_cd, weather_cd, title, kiji, sagyo_flg, bojo_flg) values (@p1, @p2, 1, @p3, @p4, 0, 0)", day, place, title, kiji)
+        Sql("insert into t_diary (diary_dt, place_cd, weather_cd, title, kiji, sagyo_flg, bojo_flg) values (@p0, @p1, 1, @p2, @p3, 0, 0)", day, place, title, kiji)
     End Sub
 
     ''' <summary>Reads through the program's own c_dbinfo.</summary>

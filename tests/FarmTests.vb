@@ -1,4 +1,3 @@
-Imports Mono.Data.Sqlite
 
 Public Class FarmTests
     Private Shared ReadOnly Dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
@@ -29,12 +28,7 @@ Public Class FarmTests
     <Fact>
     Public Sub Farm_row_saves_on_update_and_close_and_loads_back()
         FreshDb()
-        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(Dir, "diary.mdb"))
-            cn.Open()
-            Using cmd As New SqliteCommand("delete from m_farm", cn)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Sql("delete from m_farm")
         Using d As New Dialogs
             Try
                 Dim mdi As farm_diary.f_mdi = Start(d)

@@ -2,20 +2,6 @@ Imports FarPoint.Win.Spread
 
 ''' <summary>Data and screens shared by the graph and web tests.</summary>
 Public Module GraphData
-    Public Sub Sql(ByVal text As String, ParamArray args() As Object)
-        Dim dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
-        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(dir, "diary.mdb"))
-            cn.Open()
-            Using cmd As Mono.Data.Sqlite.SqliteCommand = cn.CreateCommand()
-                cmd.CommandText = text
-                For i As Integer = 0 To args.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, args(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     ''' <summary>Opens the main window and clicks a button of its menu; returns the ondoglaph it opens.</summary>
     Public Function OpenGraph(ByVal mdi As farm_diary.f_mdi, ByVal button As String) As farm_diary.ondoglaph
         mdi.Show()

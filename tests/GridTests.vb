@@ -35,11 +35,11 @@ Public Class GridTests
 
     Private Shared Sub Seed()
         FreshDb()
-        LunarTests.Sql("INSERT INTO m_place (place_cd, place_name) VALUES (1, '田んぼ'), (2, '畑')")
-        LunarTests.Sql("INSERT INTO m_weather (weather_cd, weather_name) VALUES (1, '晴れ')")
+        Sql("INSERT INTO m_place (place_cd, place_name) VALUES (1, '田んぼ'), (2, '畑')")
+        Sql("INSERT INTO m_weather (weather_cd, weather_name) VALUES (1, '晴れ')")
         For Each e As String() In {New String() {"2024-02-03", "1", "田起こし"}, New String() {"2024-02-29", "1", "畦塗り"},
                                    New String() {"2024-02-10", "2", "大根"}, New String() {"2023-02-03", "1", "去年"}}
-            LunarTests.Sql("INSERT INTO t_diary (diary_dt, place_cd, weather_cd, title, kiji) VALUES (@p0, @p1, 1, @p2, @p2)", e(0) & " 00:00:00", CInt(e(1)), e(2))
+            Sql("INSERT INTO t_diary (diary_dt, place_cd, weather_cd, title, kiji) VALUES (@p0, @p1, 1, @p2, @p2)", e(0) & " 00:00:00", CInt(e(1)), e(2))
         Next
     End Sub
 

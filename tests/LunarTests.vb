@@ -2,21 +2,6 @@ Imports farm_diary
 
 Public Class LunarTests
 
-    ''' <summary>Runs plain parameterized SQL on diary.mdb beside the program.</summary>
-    Friend Shared Sub Sql(ByVal text As String, ParamArray values() As Object)
-        Dim db As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(f_mdi).Assembly.Location), "diary.mdb")
-        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & db)
-            cn.Open()
-            Using cmd As Mono.Data.Sqlite.SqliteCommand = cn.CreateCommand()
-                cmd.CommandText = text
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     ''' <summary>The text the grid shows in a cell.</summary>
     Friend Shared Function Shown(ByVal fp As FarPoint.Win.Spread.FpSpread, ByVal r As Integer, ByVal c As Integer) As String
         Pump(100)

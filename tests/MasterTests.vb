@@ -1,24 +1,8 @@
-Imports Mono.Data.Sqlite
 
 ''' <summary>The crops/fields, weather and classification masters, opened from wf_top and f_menu.</summary>
 Public Class MasterTests
     Private Const Used As String = "このデータはすでに、日誌入力がされています。"
     Private Const OneNew As String = "新規行は1行しか追加できません。"
-
-    ''' <summary>Runs SQL on diary.mdb; a select gives its rows as "a b|c d".</summary>
-    Private Shared Function Sql(ByVal text As String) As String
-        Dim db As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location), "diary.mdb")
-        Using cn As New SqliteConnection("Data Source=" & db), cmd As New SqliteCommand(text, cn)
-            cn.Open()
-            Dim rows As New List(Of String)
-            Using r As SqliteDataReader = cmd.ExecuteReader()
-                While r.Read()
-                    rows.Add(String.Join(" ", Enumerable.Range(0, r.FieldCount).Select(Function(i) CStr(r.GetValue(i)))))
-                End While
-            End Using
-            Return String.Join("|", rows)
-        End Using
-    End Function
 
     ''' <summary>Clicks a button on owner and returns the master form it opens in the MDI parent.</summary>
     Private Shared Function Open(Of T As Form)(ByVal mdi As farm_diary.f_mdi, ByVal owner As Type, ByVal button As String) As T

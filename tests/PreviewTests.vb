@@ -9,19 +9,10 @@ Public Class PreviewTests
 
     ''' <summary>Writes an entry with a long article for each of the first n days of this month.</summary>
     Private Shared Sub AddDays(ByVal n As Integer)
-        Dim db As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location), "diary.mdb")
-        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & db)
-            cn.Open()
-            For i As Integer = 1 To n
-                Using cmd As Mono.Data.Sqlite.SqliteCommand = cn.CreateCommand()
-                    cmd.CommandText = "INSERT INTO t_diary (diary_dt, place_cd, weather_cd, title, kiji) VALUES (@d, 0, 0, @t, @k)"
-                    cmd.Parameters.AddWithValue("@d", New Date(Today.Year, Today.Month, i).ToString("yyyy-MM-dd HH:mm:ss"))
-                    cmd.Parameters.AddWithValue("@t", "作業" & i)
-                    cmd.Parameters.AddWithValue("@k", "記事" & i & StrDup(200, "畝"))
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
+        For i As Integer = 1 To n
+            Sql("INSERT INTO t_diary (diary_dt, place_cd, weather_cd, title, kiji) VALUES (@p0, 0, 0, @p1, @p2)",
+                New Date(Today.Year, Today.Month, i), "作業" & i, "記事" & i & StrDup(200, "畝"))
+        Next
     End Sub
 
     ''' <summary>Starts the program with a month of entries and opens 日誌リスト from wf_top.</summary>

@@ -1,19 +1,11 @@
 Imports Microsoft.Win32
-Imports Mono.Data.Sqlite
 
 Public Class ToolTests
     Private Shared ReadOnly Dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
 
     Private Shared Function FarmName(Optional ByVal value As String = Nothing) As String
-        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(Dir, "diary.mdb"))
-            cn.Open()
-            Using cmd As New SqliteCommand("update m_farm set farm_name = @v where @v is not null", cn)
-                cmd.Parameters.AddWithValue("@v", value)
-                cmd.ExecuteNonQuery()
-                cmd.CommandText = "select farm_name from m_farm"
-                Return CStr(cmd.ExecuteScalar())
-            End Using
-        End Using
+        Sql("update m_farm set farm_name = @p0 where @p0 is not null", value)
+        Return Sql("select farm_name from m_farm")
     End Function
 
     <Fact>

@@ -38,6 +38,29 @@ Public Module Ui
         Pump(50)
     End Sub
 
+    ''' <summary>
+    ''' Runs SQL on diary.mdb beside the program with @p0, @p1... bound to args (dates stored as
+    ''' the database keeps them); a select gives its rows as "a b|c d".
+    ''' </summary>
+    Public Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As String
+        Dim db As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location), "diary.mdb")
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & db), cmd As New Mono.Data.Sqlite.SqliteCommand(text, cn)
+            cn.Open()
+            For i As Integer = 0 To args.Length - 1
+                Dim v As Object = args(i)
+                If TypeOf v Is Date Then v = CDate(v).ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                cmd.Parameters.AddWithValue("@p" & i, v)
+            Next
+            Dim rows As New List(Of String)
+            Using r As Mono.Data.Sqlite.SqliteDataReader = cmd.ExecuteReader()
+                While r.Read()
+                    rows.Add(String.Join(" ", Enumerable.Range(0, r.FieldCount).Select(Function(i) CStr(r.GetValue(i)))))
+                End While
+            End Using
+            Return String.Join("|", rows)
+        End Using
+    End Function
+
     ''' <summary>Makes diary.mdb beside the program new and empty from its schema.</summary>
     Public Sub FreshDb()
         Dim dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
@@ -65,6 +88,7 @@ Public Class Dialogs
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Public ReadOnly Files As New Queue(Of String)
+    Private ReadOnly answered As New HashSet(Of Form)
 
     Public Sub New()
         tm.Start()
@@ -81,22 +105,25 @@ Public Class Dialogs
     End Function
 
     Private Sub tm_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tm.Tick
+        ' A dialog being answered is left alone until it has closed.
+        answered.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible Then Continue For
+            If Not f.Visible OrElse Not answered.Add(f) Then Continue For
             Select Case f.GetType.Name
                 Case "MessageBoxForm"
                     Messages.Add(CStr(Field(f, "msgbox_text")))
                     If Answers.Count > 0 Then
                         f.DialogResult = Answers.Dequeue()
                     Else
-                        DirectCast(Field(f, "buttons"), Button())(0).PerformClick()
+                        f.BeginInvoke(New MethodInvoker(AddressOf DirectCast(Field(f, "buttons"), Button())(0).PerformClick))
                     End If
                 Case "DialogForm"
                     Dim dlg As Object = Field(f, "owner")
                     If TypeOf dlg Is FileDialog Then
                         If Files.Count > 0 Then
                             DirectCast(Field(dlg, "fileNameComboBox"), ComboBox).Text = Files.Dequeue()
-                            DirectCast(Field(dlg, "openSaveButton"), Button).PerformClick()
+                            ' Clicked after this tick, so that an overwrite question it raises is answered too.
+                            f.BeginInvoke(New MethodInvoker(AddressOf DirectCast(Field(dlg, "openSaveButton"), Button).PerformClick))
                         Else
                             DirectCast(Field(dlg, "cancelButton"), Button).PerformClick()
                         End If
