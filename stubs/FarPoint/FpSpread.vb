@@ -7,39 +7,37 @@ Imports CT = FarPoint.Win.Spread.CellType
 
 Namespace FarPoint.Win.Spread
 
-    Public Class CellClickEventArgs
+    ''' <summary>The sheet's cell that an event is about.</summary>
+    Public MustInherit Class CellEventArgs
         Inherits EventArgs
         Public ReadOnly View As FpSpread
         Public ReadOnly Row As Integer
         Public ReadOnly Column As Integer
-        Public Sub New(ByVal view As FpSpread, ByVal row As Integer, ByVal column As Integer)
+        Protected Sub New(ByVal view As FpSpread, ByVal row As Integer, ByVal column As Integer)
             Me.View = view
             Me.Row = row
             Me.Column = column
+        End Sub
+    End Class
+
+    Public Class CellClickEventArgs
+        Inherits CellEventArgs
+        Public Sub New(ByVal view As FpSpread, ByVal row As Integer, ByVal column As Integer)
+            MyBase.New(view, row, column)
         End Sub
     End Class
 
     Public Class EnterCellEventArgs
-        Inherits EventArgs
-        Public ReadOnly View As FpSpread
-        Public ReadOnly Row As Integer
-        Public ReadOnly Column As Integer
+        Inherits CellEventArgs
         Public Sub New(ByVal view As FpSpread, ByVal row As Integer, ByVal column As Integer)
-            Me.View = view
-            Me.Row = row
-            Me.Column = column
+            MyBase.New(view, row, column)
         End Sub
     End Class
 
     Public Class EditorNotifyEventArgs
-        Inherits EventArgs
-        Public ReadOnly View As FpSpread
-        Public ReadOnly Row As Integer
-        Public ReadOnly Column As Integer
+        Inherits CellEventArgs
         Public Sub New(ByVal view As FpSpread, ByVal row As Integer, ByVal column As Integer)
-            Me.View = view
-            Me.Row = row
-            Me.Column = column
+            MyBase.New(view, row, column)
         End Sub
     End Class
 
