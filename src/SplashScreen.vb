@@ -2,7 +2,7 @@
 Public Class SplashScreen
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lbl_title As Label
+    Private lbl_title As Label
 
     Public Sub New()
         MyBase.New()

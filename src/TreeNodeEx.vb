@@ -2,20 +2,11 @@
 Public Class TreeNodeEx
     Inherits TreeNode
 
-    Private m_key As String
+    Public ReadOnly Key As String
 
     Public Sub New(ByVal text As String, ByVal key As String)
         MyBase.New(text)
-        m_key = key
+        Me.Key = key
     End Sub
-
-    Public Property Key() As String
-        Get
-            Return m_key
-        End Get
-        Set(ByVal value As String)
-            m_key = value
-        End Set
-    End Property
 
 End Class

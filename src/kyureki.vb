@@ -148,13 +148,14 @@ Public Module mod_kyureki
         Return JstDay(NewMoon(k))
     End Function
 
-    ' Number of the last new moon whose JST day is on or before day number dn.
-    Private Function NewMoonOnOrBefore(ByVal dn As Integer) As Integer
-        Dim k As Integer = CInt(Math.Floor((dn - 2451550.1) / SynMonth))
-        Do While NewMoonDay(k + 1) <= dn
+    ' Number of the last new moon whose time, as told by moment (a JST day number or a Julian
+    ' date), is on or before t.
+    Private Function LastNewMoon(ByVal t As Double, ByVal moment As Func(Of Integer, Double)) As Integer
+        Dim k As Integer = CInt(Math.Floor((t - 2451550.1) / SynMonth))
+        Do While moment(k + 1) <= t
             k += 1
         Loop
-        Do While NewMoonDay(k) > dn
+        Do While moment(k) > t
             k -= 1
         Loop
         Return k
@@ -163,7 +164,7 @@ Public Module mod_kyureki
     ' Number of the new moon starting month 11 (the month holding the winter solstice) of year y.
     Private Function Month11Start(ByVal y As Integer) As Integer
         Dim ws As Double = SunReaches(270.0, DayNumber(y, 12, 21))
-        Return NewMoonOnOrBefore(JstDay(ws))
+        Return LastNewMoon(JstDay(ws), Function(k) NewMoonDay(k))
     End Function
 
     ' True when the month starting at new moon k has a principal term on one of its JST days.
@@ -175,14 +176,7 @@ Public Module mod_kyureki
 
     ' Days since the last new moon at a Julian date (UT).
     Private Function MoonAge(ByVal jd As Double) As Double
-        Dim k As Integer = CInt(Math.Floor((jd - 2451550.1) / SynMonth))
-        Do While NewMoon(k + 1) <= jd
-            k += 1
-        Loop
-        Do While NewMoon(k) > jd
-            k -= 1
-        Loop
-        Return jd - NewMoon(k)
+        Return jd - NewMoon(LastNewMoon(jd, AddressOf NewMoon))
     End Function
 
     ' Illuminated fraction of the moon's disk (0 to 1) at a Julian date (UT).

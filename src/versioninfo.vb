@@ -2,9 +2,9 @@
 Public Class versioninfo
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lbl_name As Label
-    Friend WithEvents lbl_version As Label
-    Friend WithEvents btn_ok As Button
+    Friend lbl_name As Label
+    Friend lbl_version As Label
+    Friend btn_ok As Button
 
     Public Sub New()
         MyBase.New()
@@ -28,10 +28,6 @@ Public Class versioninfo
         Me.ShowInTaskbar = False
         Me.StartPosition = FormStartPosition.CenterParent
         Me.ClientSize = New Size(320, 120)
-    End Sub
-
-    Private Sub btn_ok_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_ok.Click
-        Me.Close()
     End Sub
 
 End Class

@@ -43,12 +43,6 @@ Public Class wf_anc1
         Me.del_flg = flg
     End Sub
 
-    Public ReadOnly Property DelFlg() As Boolean
-        Get
-            Return Me.del_flg
-        End Get
-    End Property
-
     Private Sub BtnAddRow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAddRow.Click
         AddRow()
     End Sub
