@@ -1,6 +1,5 @@
 ''' <summary>
-''' Helpers for a spread grid on the program's forms. Move_EnterKey(1) makes Enter move to the next
-''' cell (to the right, then on to the next row), as the masters and the month list expect.
+''' Helpers for a spread grid on the program's forms.
 ''' </summary>
 Public Class c_func_fps
     Private fps As FarPoint.Win.Spread.FpSpread
@@ -10,7 +9,8 @@ Public Class c_func_fps
     End Sub
 
     ''' <summary>
-    ''' mode 1: Enter moves to the next cell. Any other mode leaves Enter to the grid's default.
+    ''' mode 1: Enter moves to the next cell (to the right, then on to the next row), as the masters and
+    ''' the month list expect. Any other mode leaves Enter to the grid's default.
     ''' </summary>
     Public Sub Move_EnterKey(ByVal mode As Integer)
         fps.EnterKeyMovesToNextCell = (mode = 1)

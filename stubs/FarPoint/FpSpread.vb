@@ -138,9 +138,6 @@ Namespace FarPoint.Win.Spread
 
         Private WithEvents _grid As SpreadGrid
         Private ReadOnly _sheets As SheetViewCollection
-        Private _activeSheetIndex As Integer
-        Private _hPolicy As ScrollBarPolicy = ScrollBarPolicy.AsNeeded
-        Private _vPolicy As ScrollBarPolicy = ScrollBarPolicy.AsNeeded
         Private _initCount As Integer
         Private _dirty As Boolean
         Private _queued As Boolean
@@ -173,25 +170,9 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        Public Property HorizontalScrollBarPolicy() As ScrollBarPolicy
-            Get
-                Return _hPolicy
-            End Get
-            Set(ByVal value As ScrollBarPolicy)
-                _hPolicy = value
-                ScheduleRender()
-            End Set
-        End Property
-
-        Public Property VerticalScrollBarPolicy() As ScrollBarPolicy
-            Get
-                Return _vPolicy
-            End Get
-            Set(ByVal value As ScrollBarPolicy)
-                _vPolicy = value
-                ScheduleRender()
-            End Set
-        End Property
+        ''' <summary>Set by the designers, before the grid is first drawn.</summary>
+        Public Property HorizontalScrollBarPolicy As ScrollBarPolicy
+        Public Property VerticalScrollBarPolicy As ScrollBarPolicy
 
         Public ReadOnly Property Sheets() As SheetViewCollection
             Get
@@ -199,20 +180,17 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        Public Property ActiveSheetIndex() As Integer
+        ''' <summary>The first sheet is the active one; nothing here picks another.</summary>
+        Public ReadOnly Property ActiveSheetIndex() As Integer
             Get
-                Return _activeSheetIndex
+                Return 0
             End Get
-            Set(ByVal value As Integer)
-                _activeSheetIndex = value
-                ScheduleRender()
-            End Set
         End Property
 
         Public ReadOnly Property ActiveSheet() As SheetView
             Get
-                If _activeSheetIndex < 0 OrElse _activeSheetIndex >= _sheets.Count Then Return Nothing
-                Return _sheets(_activeSheetIndex)
+                If _sheets.Count = 0 Then Return Nothing
+                Return _sheets(0)
             End Get
         End Property
 
@@ -282,9 +260,8 @@ Namespace FarPoint.Win.Spread
                 _grid.Columns.Clear()
                 If sh Is Nothing Then Return
 
-                _grid.ReadOnly = (sh.OperationMode = OperationMode.ReadOnly)
                 _grid.SelectionMode = If(sh.OperationMode = OperationMode.RowMode, DataGridViewSelectionMode.FullRowSelect, DataGridViewSelectionMode.CellSelect)
-                _grid.ScrollBars = ScrollBarsFor(_hPolicy, _vPolicy)
+                _grid.ScrollBars = ScrollBarsFor(HorizontalScrollBarPolicy, VerticalScrollBarPolicy)
                 _grid.CellBorderStyle = BorderFor(sh.HorizontalGridLine, sh.VerticalGridLine)
                 If Not sh.DefaultStyle.BackColor.IsEmpty Then _grid.DefaultCellStyle.BackColor = sh.DefaultStyle.BackColor
                 If Not sh.DefaultStyle.ForeColor.IsEmpty Then _grid.DefaultCellStyle.ForeColor = sh.DefaultStyle.ForeColor
@@ -301,7 +278,6 @@ Namespace FarPoint.Win.Spread
                     gc.HeaderText = col.Label
                     gc.Width = Math.Max(2, CInt(col.Width))
                     gc.Visible = col.Visible
-                    gc.Resizable = If(col.Resizable, DataGridViewTriState.True, DataGridViewTriState.False)
                     _grid.Columns.Add(gc)
                 Next
                 If ncol = 0 Then Return
@@ -340,7 +316,7 @@ Namespace FarPoint.Win.Spread
         Private Function MinRowHeight(ByVal sh As SheetView, ByVal r As Integer) As Integer
             Dim h As Integer = 3
             For c As Integer = 0 To sh.ColumnCount - 1
-                If sh.Columns(c).Visible Then h = Math.Max(h, If(sh.FontAt(r, c), _grid.Font).Height + 6)
+                If sh.Columns(c).Visible Then h = Math.Max(h, If(sh.StyleAt(r, c).Font, _grid.Font).Height + 6)
             Next
             Return h
         End Function
@@ -353,7 +329,7 @@ Namespace FarPoint.Win.Spread
                 Return cb
             End If
             Dim tb As New DataGridViewTextBoxCell()
-            If TypeOf ct Is CT.TextCellType Then tb.MaxInputLength = Math.Max(1, DirectCast(ct, CT.TextCellType).MaxLength)
+            If TypeOf ct Is CT.TextCellType Then tb.MaxInputLength = DirectCast(ct, CT.TextCellType).MaxLength
             Return tb
         End Function
 
@@ -373,15 +349,12 @@ Namespace FarPoint.Win.Spread
             End If
             gc.ReadOnly = sh.LockedAt(r, c)
             Dim st As DataGridViewCellStyle = gc.Style
-            Dim f As Font = sh.FontAt(r, c)
-            If f IsNot Nothing Then
-                st.Font = f
-            End If
-            Dim back As Color = sh.BackColorAt(r, c)
-            If Not back.IsEmpty Then st.BackColor = back
-            Dim fore As Color = sh.ForeColorAt(r, c)
+            Dim s As StyleInfo = sh.StyleAt(r, c)
+            If s.Font IsNot Nothing Then st.Font = s.Font
+            If Not s.BackColor.IsEmpty Then st.BackColor = s.BackColor
+            Dim fore As Color = s.ForeColor
             If Not fore.IsEmpty Then st.ForeColor = fore
-            st.Alignment = AlignmentFor(sh.HAlignAt(r, c), sh.VAlignAt(r, c))
+            st.Alignment = If(s.HorizontalAlignment = CellHorizontalAlignment.Center, DataGridViewContentAlignment.MiddleCenter, If(s.HorizontalAlignment = CellHorizontalAlignment.Right, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleLeft))
             If ct IsNot Nothing AndAlso ct.WordWrap Then st.WrapMode = DataGridViewTriState.True
             If TypeOf ct Is CT.TextCellType AndAlso DirectCast(ct, CT.TextCellType).Multiline Then st.WrapMode = DataGridViewTriState.True
             If TypeOf ct Is CT.ButtonCellType Then
@@ -472,27 +445,12 @@ Namespace FarPoint.Win.Spread
             If s.Font IsNot Nothing Then st.Font = s.Font
         End Sub
 
-        Friend Shared Function AlignmentFor(ByVal h As CellHorizontalAlignment, ByVal v As CellVerticalAlignment) As DataGridViewContentAlignment
-            Dim col As Integer = 0
-            If h = CellHorizontalAlignment.Center Then col = 1
-            If h = CellHorizontalAlignment.Right Then col = 2
-            Select Case v
-                Case CellVerticalAlignment.Top
-                    Return {DataGridViewContentAlignment.TopLeft, DataGridViewContentAlignment.TopCenter, DataGridViewContentAlignment.TopRight}(col)
-                Case CellVerticalAlignment.Bottom
-                    Return {DataGridViewContentAlignment.BottomLeft, DataGridViewContentAlignment.BottomCenter, DataGridViewContentAlignment.BottomRight}(col)
-                Case Else
-                    Return {DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleCenter, DataGridViewContentAlignment.MiddleRight}(col)
-            End Select
-        End Function
-
         ' ---- drawing the column header (several rows, spans) and row numbers ----
 
         Friend Sub PaintColumnHeader(ByVal g As Graphics)
             Dim sh As SheetView = ActiveSheet
             If sh Is Nothing OrElse _dirty OrElse Not _grid.ColumnHeadersVisible OrElse _grid.ColumnCount = 0 Then Return
             Dim hdr As SheetColumnHeader = sh.ColumnHeader
-            Dim n As Integer = hdr.RowCount
             Dim ncol As Integer = _grid.ColumnCount
             Dim border As Integer = If(_grid.BorderStyle = BorderStyle.None, 0, If(_grid.BorderStyle = BorderStyle.Fixed3D, 2, 1))
             Dim x0 As Integer = border + If(_grid.RowHeadersVisible, _grid.RowHeadersWidth, 0)
@@ -506,7 +464,7 @@ Namespace FarPoint.Win.Spread
                 If _grid.Columns(c).Visible Then x += _grid.Columns(c).Width
             Next
             lefts(ncol) = x
-            Dim h As Single = CSng(_grid.ColumnHeadersHeight) / n
+            Dim h As Single = CSng(_grid.ColumnHeadersHeight) / hdr.RowCount
             Dim style As StyleInfo = hdr.DefaultStyle
             Dim back As Color = If(style.BackColor.IsEmpty, SystemColors.Control, style.BackColor)
             Dim fore As Color = If(style.ForeColor.IsEmpty, SystemColors.ControlText, style.ForeColor)
@@ -518,31 +476,16 @@ Namespace FarPoint.Win.Spread
                 End Using
             End If
             g.SetClip(New Rectangle(x0, border, Math.Max(0, _grid.ClientSize.Width - x0), _grid.ColumnHeadersHeight))
-            Dim covered As New HashSet(Of Integer)
             Using fmt As New StringFormat(), bb As New SolidBrush(back), fb As New SolidBrush(fore), pen As New Pen(SystemColors.ControlDark)
                 fmt.Alignment = StringAlignment.Center
                 fmt.LineAlignment = StringAlignment.Center
-                For r As Integer = 0 To n - 1
-                    For c As Integer = 0 To ncol - 1
-                        If covered.Contains(r * 10000 + c) Then Continue For
-                        Dim hc As HeaderCell = hdr.Cells.Find(r, c)
-                        Dim rs As Integer = 1
-                        Dim cs As Integer = 1
-                        If hc IsNot Nothing Then
-                            rs = Math.Max(1, Math.Min(hc.RowSpan, n - r))
-                            cs = Math.Max(1, Math.Min(hc.ColumnSpan, ncol - c))
-                        End If
-                        For i As Integer = r To r + rs - 1
-                            For j As Integer = c To c + cs - 1
-                                covered.Add(i * 10000 + j)
-                            Next
-                        Next
-                        Dim rect As New RectangleF(lefts(c), border + r * h, lefts(c + cs) - lefts(c), rs * h)
-                        If rect.Width <= 0 Then Continue For
-                        g.FillRectangle(bb, rect)
-                        g.DrawRectangle(pen, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
-                        If hc IsNot Nothing AndAlso hc.Text <> "" Then g.DrawString(hc.Text, font, fb, rect, fmt)
-                    Next
+                For Each s As Tuple(Of HeaderCell, Rectangle) In hdr.Spans(ncol)
+                    Dim sp As Rectangle = s.Item2
+                    Dim rect As New RectangleF(lefts(sp.Left), border + sp.Top * h, lefts(sp.Right) - lefts(sp.Left), sp.Height * h)
+                    If rect.Width <= 0 Then Continue For
+                    g.FillRectangle(bb, rect)
+                    g.DrawRectangle(pen, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
+                    If s.Item1 IsNot Nothing AndAlso s.Item1.Text <> "" Then g.DrawString(s.Item1.Text, font, fb, rect, fmt)
                 Next
             End Using
             g.ResetClip()
@@ -574,11 +517,7 @@ Namespace FarPoint.Win.Spread
             Dim sh As SheetView = ActiveSheet
             If _rendering OrElse sh Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             sh.SetActiveFromView(e.RowIndex, e.ColumnIndex)
-            Dim ct As CT.BaseCellType = sh.CellTypeAt(e.RowIndex, e.ColumnIndex)
-            Dim isButton As Boolean = TypeOf ct Is CT.ButtonCellType
-            If TypeOf ct Is CT.ComboBoxCellType AndAlso Not _grid.IsCurrentCellInEditMode AndAlso _grid.BeginEdit(False) AndAlso _combo IsNot Nothing Then
-                _combo.DroppedDown = True
-            End If
+            Dim isButton As Boolean = TypeOf sh.CellTypeAt(e.RowIndex, e.ColumnIndex) Is CT.ButtonCellType
             RaiseEvent CellClick(Me, New CellClickEventArgs(Me, e.RowIndex, e.ColumnIndex))
             If isButton Then RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(Me, e.RowIndex, e.ColumnIndex))
             UpdateAll()

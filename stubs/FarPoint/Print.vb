@@ -16,27 +16,13 @@ Namespace FarPoint.Win.Spread
         Public Property Header As String = ""
         Public Property Footer As String = ""
         Public Property ShowColor As Boolean = True
-        Public Property Orientation As PrintOrientation = PrintOrientation.Auto
+        Public Property Orientation As PrintOrientation
         Public Property BestFitRows As Boolean
         Public Property ShowRowHeaders As Boolean = True
         Public Property ShowPrintDialog As Boolean
     End Class
 
     Partial Public Class SheetView
-        Private _printInfo As PrintInfo
-
-        Public Property PrintInfo() As PrintInfo
-            Get
-                Return _printInfo
-            End Get
-            Set(ByVal value As PrintInfo)
-                _printInfo = If(value, New PrintInfo)
-            End Set
-        End Property
-
-        Private Sub ResetPrintInfo()
-            _printInfo = New PrintInfo
-        End Sub
 
         ''' <summary>The text a cell shows or prints (a button cell shows its own text).</summary>
         Friend Function ShownText(ByVal row As Integer, ByVal column As Integer) As String
@@ -45,27 +31,14 @@ Namespace FarPoint.Win.Spread
             Return TextAt(row, column)
         End Function
 
-        ''' <summary>Writes the sheet's cells as text: each cell wrapped in cellDelimiter, cells separated by
-        ''' columnDelimiter, rows ended by rowDelimiter; unformatted writes values rather than shown text.</summary>
+        ''' <summary>Writes the sheet's cell values as text: each cell wrapped in cellDelimiter, cells separated by
+        ''' columnDelimiter, rows ended by rowDelimiter. The program asks for unformatted values without headers.</summary>
         Public Function SaveTextFile(ByVal fileName As String, ByVal unformatted As Boolean, ByVal includeHeaders As Model.IncludeHeaders, ByVal rowDelimiter As String, ByVal columnDelimiter As String, ByVal cellDelimiter As String) As Boolean
             Dim sb As New System.Text.StringBuilder
-            Dim n As Integer = RowCount
-            Dim withCol As Boolean = includeHeaders = Model.IncludeHeaders.BothCustomOnly OrElse includeHeaders = Model.IncludeHeaders.ColumnHeadersCustomOnly
-            If withCol Then
-                For r As Integer = 0 To ColumnHeader.RowCount - 1
-                    For c As Integer = 0 To ColumnCount - 1
-                        If c > 0 Then sb.Append(columnDelimiter)
-                        Dim hc As HeaderCell = ColumnHeader.Cells.Find(r, c)
-                        sb.Append(cellDelimiter).Append(If(hc Is Nothing, "", hc.Text)).Append(cellDelimiter)
-                    Next
-                    sb.Append(rowDelimiter)
-                Next
-            End If
-            For r As Integer = 0 To n - 1
+            For r As Integer = 0 To RowCount - 1
                 For c As Integer = 0 To ColumnCount - 1
                     If c > 0 Then sb.Append(columnDelimiter)
-                    Dim t As String = If(unformatted, FormatValue(CellAt(r, c).Value), ShownText(r, c))
-                    sb.Append(cellDelimiter).Append(t).Append(cellDelimiter)
+                    sb.Append(cellDelimiter).Append(FormatValue(CellAt(r, c).Value)).Append(cellDelimiter)
                 Next
                 sb.Append(rowDelimiter)
             Next
@@ -85,7 +58,7 @@ Namespace FarPoint.Win.Spread
             Dim dateStyle As ICellStyle = wb.CreateCellStyle()
             dateStyle.DataFormat = wb.CreateDataFormat().GetFormat("yyyy/mm/dd")
             Dim top As Integer = 0
-            If includeHeaders = Model.IncludeHeaders.BothCustomOnly OrElse includeHeaders = Model.IncludeHeaders.ColumnHeadersCustomOnly Then
+            If includeHeaders = Model.IncludeHeaders.BothCustomOnly Then
                 For r As Integer = 0 To sh.ColumnHeader.RowCount - 1
                     Dim xr As IRow = ws.CreateRow(r)
                     For c As Integer = 0 To sh.ColumnCount - 1
@@ -140,8 +113,8 @@ Namespace FarPoint.Win.Spread
         End Class
 
         Private Class PageLayout
-            Public Columns As New List(Of Integer)
-            Public Widths As New List(Of Single)
+            ''' <summary>Each sheet column's left edge (a hidden column has no width), then the right edge.</summary>
+            Public Lefts() As Single
             Public RowHeaderWidth As Single
             Public HeaderRowHeight As Single
             Public RowHeights As New List(Of Single)
@@ -281,18 +254,18 @@ Namespace FarPoint.Win.Spread
             ' sheet pixels are drawn at 1/100 inch, scaled down when they are wider than the page
             Dim unit As Single = 100.0F / 96.0F
             Dim showRowHeader As Boolean = pi.ShowRowHeaders AndAlso sh.RowHeader.Visible AndAlso sh.RowHeader.ColumnCount > 0
+            Dim ncol As Integer = sh.ColumnCount
             Dim total As Single = If(showRowHeader, 40, 0)
-            For c As Integer = 0 To sh.ColumnCount - 1
-                If sh.Columns(c).Visible Then
-                    lay.Columns.Add(c)
-                    total += sh.Columns(c).Width
-                End If
+            For c As Integer = 0 To ncol - 1
+                If sh.Columns(c).Visible Then total += sh.Columns(c).Width
             Next
             Dim scale As Single = unit
             If total * unit > lay.Body.Width AndAlso total > 0 Then scale = lay.Body.Width / total
             lay.RowHeaderWidth = If(showRowHeader, 40 * scale, 0)
-            For Each c As Integer In lay.Columns
-                lay.Widths.Add(sh.Columns(c).Width * scale)
+            ReDim lay.Lefts(ncol)
+            lay.Lefts(0) = lay.Body.Left + lay.RowHeaderWidth
+            For c As Integer = 0 To ncol - 1
+                lay.Lefts(c + 1) = lay.Lefts(c) + If(sh.Columns(c).Visible, sh.Columns(c).Width * scale, 0)
             Next
             lay.HeaderRowHeight = If(sh.ColumnHeader.Visible, HeaderRowHeight * unit * sh.ColumnHeader.RowCount, 0)
 
@@ -303,9 +276,10 @@ Namespace FarPoint.Win.Spread
                 Dim h As Single = sh.Rows(r).Height * unit
                 If pi.BestFitRows Then
                     h = 0
-                    For i As Integer = 0 To lay.Columns.Count - 1
-                        Dim f As Font = If(sh.FontAt(r, lay.Columns(i)), baseFont)
-                        Dim sz As SizeF = g.MeasureString(sh.ShownText(r, lay.Columns(i)), f, CInt(Math.Max(1, lay.Widths(i) - 4)))
+                    For c As Integer = 0 To ncol - 1
+                        If Not sh.Columns(c).Visible Then Continue For
+                        Dim f As Font = If(sh.StyleAt(r, c).Font, baseFont)
+                        Dim sz As SizeF = g.MeasureString(sh.ShownText(r, c), f, CInt(Math.Max(1, lay.Lefts(c + 1) - lay.Lefts(c) - 4)))
                         h = Math.Max(h, sz.Height + 4)
                     Next
                     h = Math.Max(h, 20 * unit)
@@ -354,64 +328,36 @@ Namespace FarPoint.Win.Spread
             Dim pages As Integer = lay.PageStarts.Count
             If page < 1 OrElse page > pages Then Return
             Dim pi As PrintInfo = sh.PrintInfo
-            Dim inner As New RectangleF(rect.X + PrintMargin, rect.Y + PrintMargin, rect.Width - 2 * PrintMargin, rect.Height - 2 * PrintMargin)
-            DrawPrintLine(g, ParsePrintCodes(pi.Header, page, pages, Me.Font), inner.Left, inner.Width, lay.HeaderTop)
-            DrawPrintLine(g, ParsePrintCodes(pi.Footer, page, pages, Me.Font), inner.Left, inner.Width, lay.FooterTop)
+            DrawPrintLine(g, ParsePrintCodes(pi.Header, page, pages, Me.Font), lay.Body.Left, lay.Body.Width, lay.HeaderTop)
+            DrawPrintLine(g, ParsePrintCodes(pi.Footer, page, pages, Me.Font), lay.Body.Left, lay.Body.Width, lay.FooterTop)
 
             Dim firstRow As Integer = lay.PageStarts(page - 1)
             Dim lastRow As Integer = If(page < pages, lay.PageStarts(page), sh.RowCount) - 1
-            Dim lefts As New List(Of Single)
-            Dim x As Single = lay.Body.Left + lay.RowHeaderWidth
-            For Each w As Single In lay.Widths
-                lefts.Add(x)
-                x += w
-            Next
-            lefts.Add(x)
+            Dim lefts() As Single = lay.Lefts
             Dim y As Single = lay.Body.Top
             Using fmt As New StringFormat(), pen As New Pen(Color.Gray)
                 fmt.Trimming = StringTrimming.Character
+                fmt.LineAlignment = StringAlignment.Center
                 ' column header rows, with spans
                 If lay.HeaderRowHeight > 0 Then
-                    Dim n As Integer = sh.ColumnHeader.RowCount
-                    Dim rh As Single = lay.HeaderRowHeight / n
-                    Dim hfont As Font = If(sh.ColumnHeader.DefaultStyle.Font, Me.Font)
+                    Dim hs As StyleInfo = sh.ColumnHeader.DefaultStyle
+                    Dim rh As Single = lay.HeaderRowHeight / sh.ColumnHeader.RowCount
                     fmt.Alignment = StringAlignment.Center
-                    fmt.LineAlignment = StringAlignment.Center
-                    Dim covered As New HashSet(Of Integer)
-                    For r As Integer = 0 To n - 1
-                        For i As Integer = 0 To lay.Columns.Count - 1
-                            Dim c As Integer = lay.Columns(i)
-                            If covered.Contains(r * 10000 + c) Then Continue For
-                            Dim hc As HeaderCell = sh.ColumnHeader.Cells.Find(r, c)
-                            Dim rs As Integer = 1
-                            Dim cs As Integer = 1
-                            If hc IsNot Nothing Then
-                                rs = Math.Max(1, Math.Min(hc.RowSpan, n - r))
-                                cs = Math.Max(1, Math.Min(hc.ColumnSpan, sh.ColumnCount - c))
-                            End If
-                            Dim j As Integer = i
-                            While j + 1 < lay.Columns.Count AndAlso lay.Columns(j + 1) < c + cs
-                                j += 1
-                            End While
-                            For rr As Integer = r To r + rs - 1
-                                For cc As Integer = c To c + cs - 1
-                                    covered.Add(rr * 10000 + cc)
-                                Next
-                            Next
-                            Dim cellRect As New RectangleF(lefts(i), y + r * rh, lefts(j + 1) - lefts(i), rs * rh)
-                            If pi.ShowColor AndAlso Not sh.ColumnHeader.DefaultStyle.BackColor.IsEmpty Then
-                                Using b As New SolidBrush(sh.ColumnHeader.DefaultStyle.BackColor)
-                                    g.FillRectangle(b, cellRect)
-                                End Using
-                            End If
-                            g.DrawRectangle(pen, cellRect.X, cellRect.Y, cellRect.Width, cellRect.Height)
-                            If hc IsNot Nothing Then
-                                Dim fore As Color = If(pi.ShowColor AndAlso Not sh.ColumnHeader.DefaultStyle.ForeColor.IsEmpty, sh.ColumnHeader.DefaultStyle.ForeColor, Color.Black)
-                                Using b As New SolidBrush(fore)
-                                    g.DrawString(hc.Text, hfont, b, cellRect, fmt)
-                                End Using
-                            End If
-                        Next
+                    For Each s As Tuple(Of HeaderCell, Rectangle) In sh.ColumnHeader.Spans(sh.ColumnCount)
+                        Dim sp As Rectangle = s.Item2
+                        Dim cellRect As New RectangleF(lefts(sp.Left), y + sp.Top * rh, lefts(sp.Right) - lefts(sp.Left), sp.Height * rh)
+                        If cellRect.Width <= 0 Then Continue For
+                        If pi.ShowColor AndAlso Not hs.BackColor.IsEmpty Then
+                            Using b As New SolidBrush(hs.BackColor)
+                                g.FillRectangle(b, cellRect)
+                            End Using
+                        End If
+                        g.DrawRectangle(pen, cellRect.X, cellRect.Y, cellRect.Width, cellRect.Height)
+                        If s.Item1 IsNot Nothing Then
+                            Using b As New SolidBrush(If(pi.ShowColor AndAlso Not hs.ForeColor.IsEmpty, hs.ForeColor, Color.Black))
+                                g.DrawString(s.Item1.Text, If(hs.Font, Me.Font), b, cellRect, fmt)
+                            End Using
+                        End If
                     Next
                     y += lay.HeaderRowHeight
                 End If
@@ -422,26 +368,21 @@ Namespace FarPoint.Win.Spread
                         Dim rhRect As New RectangleF(lay.Body.Left, y, lay.RowHeaderWidth, h)
                         g.DrawRectangle(pen, rhRect.X, rhRect.Y, rhRect.Width, rhRect.Height)
                         fmt.Alignment = StringAlignment.Center
-                        fmt.LineAlignment = StringAlignment.Center
                         g.DrawString((r + 1).ToString(), Me.Font, Brushes.Black, rhRect, fmt)
                     End If
-                    For i As Integer = 0 To lay.Columns.Count - 1
-                        Dim c As Integer = lay.Columns(i)
-                        Dim cellRect As New RectangleF(lefts(i), y, lay.Widths(i), h)
-                        Dim back As Color = sh.BackColorAt(r, c)
-                        If pi.ShowColor AndAlso Not back.IsEmpty Then
-                            Using b As New SolidBrush(back)
+                    For c As Integer = 0 To sh.ColumnCount - 1
+                        If Not sh.Columns(c).Visible Then Continue For
+                        Dim cellRect As New RectangleF(lefts(c), y, lefts(c + 1) - lefts(c), h)
+                        Dim st As StyleInfo = sh.StyleAt(r, c)
+                        If pi.ShowColor AndAlso Not st.BackColor.IsEmpty Then
+                            Using b As New SolidBrush(st.BackColor)
                                 g.FillRectangle(b, cellRect)
                             End Using
                         End If
                         g.DrawRectangle(pen, cellRect.X, cellRect.Y, cellRect.Width, cellRect.Height)
-                        Dim a As DataGridViewContentAlignment = AlignmentFor(sh.HAlignAt(r, c), sh.VAlignAt(r, c))
-                        fmt.Alignment = If(a.ToString().EndsWith("Center"), StringAlignment.Center, If(a.ToString().EndsWith("Right"), StringAlignment.Far, StringAlignment.Near))
-                        fmt.LineAlignment = If(a.ToString().StartsWith("Top"), StringAlignment.Near, If(a.ToString().StartsWith("Bottom"), StringAlignment.Far, StringAlignment.Center))
-                        Dim fore As Color = sh.ForeColorAt(r, c)
-                        If Not pi.ShowColor OrElse fore.IsEmpty Then fore = Color.Black
-                        Using b As New SolidBrush(fore)
-                            g.DrawString(sh.ShownText(r, c), If(sh.FontAt(r, c), Me.Font), b, RectangleF.Inflate(cellRect, -2, -2), fmt)
+                        fmt.Alignment = If(st.HorizontalAlignment = CellHorizontalAlignment.Center, StringAlignment.Center, If(st.HorizontalAlignment = CellHorizontalAlignment.Right, StringAlignment.Far, StringAlignment.Near))
+                        Using b As New SolidBrush(If(pi.ShowColor AndAlso Not st.ForeColor.IsEmpty, st.ForeColor, Color.Black))
+                            g.DrawString(sh.ShownText(r, c), If(st.Font, Me.Font), b, RectangleF.Inflate(cellRect, -2, -2), fmt)
                         End Using
                     Next
                     y += h

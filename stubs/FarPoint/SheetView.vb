@@ -8,12 +8,30 @@ Imports CT = FarPoint.Win.Spread.CellType
 
 Namespace FarPoint.Win.Spread
 
-    ''' <summary>A column. Style settings are plain values read when the sheet is drawn; a change
-    ''' of cell type, lock or visibility redraws the sheet.</summary>
+    ''' <summary>A column or a cell: its style (plain values read when the sheet is drawn) and its
+    ''' cell type, whose change redraws the sheet.</summary>
+    Public MustInherit Class CellStyle
+        Inherits StyleInfo
+        Private _cellType As CT.BaseCellType
+
+        Protected MustOverride Sub Changed(ByVal structural As Boolean)
+
+        Public Property CellType() As CT.BaseCellType
+            Get
+                Return _cellType
+            End Get
+            Set(ByVal value As CT.BaseCellType)
+                _cellType = value
+                Changed(True)
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A column; a change of lock or visibility redraws the sheet.</summary>
     Public Class Column
+        Inherits CellStyle
         Private ReadOnly _sheet As SheetView
         Friend Index As Integer
-        Private _cellType As CT.BaseCellType
         Private _label As String = ""
         Private _locked As Boolean
         Private _visible As Boolean = True
@@ -23,26 +41,13 @@ Namespace FarPoint.Win.Spread
             Me.Index = index
         End Sub
 
-        Private Sub Changed()
-            If _sheet IsNot Nothing Then _sheet.Changed(True)
+        Protected Overrides Sub Changed(ByVal structural As Boolean)
+            If _sheet IsNot Nothing Then _sheet.Changed(structural)
         End Sub
 
-        Public Property Resizable As Boolean = True
+        Public Property Resizable As Boolean
         Public Property DataField As String = ""
-        Public Property Font As Font
         Public Property Width As Single = 60
-        Public Property HorizontalAlignment As CellHorizontalAlignment = CellHorizontalAlignment.General
-        Public Property VerticalAlignment As CellVerticalAlignment = CellVerticalAlignment.General
-
-        Public Property CellType() As CT.BaseCellType
-            Get
-                Return _cellType
-            End Get
-            Set(ByVal value As CT.BaseCellType)
-                _cellType = value
-                Changed()
-            End Set
-        End Property
 
         ''' <summary>The text of this column in the last column-header row.</summary>
         Public Property Label() As String
@@ -65,7 +70,7 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(ByVal value As Boolean)
                 _locked = value
-                Changed()
+                Changed(True)
             End Set
         End Property
 
@@ -75,12 +80,13 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(ByVal value As Boolean)
                 _visible = value
-                Changed()
+                Changed(True)
             End Set
         End Property
     End Class
 
     Public Class Row
+        Inherits StyleInfo
         Friend ReadOnly Sheet As SheetView
         Friend DataRow As DataRow
         Friend ReadOnly CellMap As New Dictionary(Of Integer, Cell)
@@ -92,9 +98,6 @@ Namespace FarPoint.Win.Spread
             Me.DataRow = dataRow
             _isDefault = isDefault
         End Sub
-
-        Public Property Font As Font
-        Public Property VerticalAlignment As CellVerticalAlignment = CellVerticalAlignment.General
 
         Public Property Height() As Single
             Get
@@ -110,10 +113,10 @@ Namespace FarPoint.Win.Spread
     End Class
 
     Public Class Cell
+        Inherits CellStyle
         Private ReadOnly _row As Row
         Private ReadOnly _col As Integer
         Private _value As Object
-        Private _cellType As CT.BaseCellType
         Private _locked As Boolean?
 
         ''' <summary>row is Nothing for a cell outside the sheet: it holds its value but nothing shows it.</summary>
@@ -122,26 +125,11 @@ Namespace FarPoint.Win.Spread
             _col = column
         End Sub
 
-        Private Sub Changed(ByVal structural As Boolean)
+        Protected Overrides Sub Changed(ByVal structural As Boolean)
             If _row IsNot Nothing AndAlso _row.Sheet IsNot Nothing Then _row.Sheet.CellChanged(_row, _col, structural)
         End Sub
 
-        Public Property ParseFormatString As String = ""
-        Public Property BackColor As Color = Color.Empty
-        Public Property ForeColor As Color = Color.Empty
-        Public Property Font As Font
-        Public Property HorizontalAlignment As CellHorizontalAlignment = CellHorizontalAlignment.General
-        Public Property VerticalAlignment As CellVerticalAlignment = CellVerticalAlignment.General
-
-        Public Property CellType() As CT.BaseCellType
-            Get
-                Return _cellType
-            End Get
-            Set(ByVal value As CT.BaseCellType)
-                _cellType = value
-                Changed(True)
-            End Set
-        End Property
+        Public Property ParseFormatString As String
 
         ''' <summary>The cell's own lock, else its column's.</summary>
         Public Property Locked() As Boolean
@@ -209,7 +197,7 @@ Namespace FarPoint.Win.Spread
         End Property
 
         Friend Function EffectiveCellType() As CT.BaseCellType
-            If _cellType IsNot Nothing Then Return _cellType
+            If CellType IsNot Nothing Then Return CellType
             If _row IsNot Nothing AndAlso _row.Sheet IsNot Nothing AndAlso _col < _row.Sheet.ColumnCount Then Return _row.Sheet.Columns(_col).CellType
             Return Nothing
         End Function
@@ -239,12 +227,6 @@ Namespace FarPoint.Win.Spread
         Public Function [Get](ByVal index As Integer) As Column
             Return _list(index)
         End Function
-
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return _list.Count
-            End Get
-        End Property
     End Class
 
     Public Class RowCollection
@@ -328,6 +310,29 @@ Namespace FarPoint.Win.Spread
         Public Property Visible As Boolean = True
         Public ReadOnly Property Cells As New HeaderCellCollection
         Public ReadOnly Property DefaultStyle As New StyleInfo
+
+        ''' <summary>The header's cells as drawn, row by row: each with its place (column, row, columns and rows
+        ''' spanned, kept inside the header), none where an earlier cell spans; Nothing for a cell never set.</summary>
+        Friend Iterator Function Spans(ByVal columnCount As Integer) As IEnumerable(Of Tuple(Of HeaderCell, Rectangle))
+            Dim covered As New HashSet(Of Point)
+            For r As Integer = 0 To RowCount - 1
+                For c As Integer = 0 To columnCount - 1
+                    If covered.Contains(New Point(c, r)) Then Continue For
+                    Dim hc As HeaderCell = Cells.Find(r, c)
+                    Dim sp As New Rectangle(c, r, 1, 1)
+                    If hc IsNot Nothing Then
+                        sp.Width = Math.Max(1, Math.Min(hc.ColumnSpan, columnCount - c))
+                        sp.Height = Math.Max(1, Math.Min(hc.RowSpan, RowCount - r))
+                    End If
+                    For i As Integer = sp.Top To sp.Bottom - 1
+                        For j As Integer = sp.Left To sp.Right - 1
+                            covered.Add(New Point(j, i))
+                        Next
+                    Next
+                    Yield Tuple.Create(hc, sp)
+                Next
+            Next
+        End Function
     End Class
 
     Public Class SheetRowHeader
@@ -369,6 +374,7 @@ Namespace FarPoint.Win.Spread
         Public Property ActiveSkin As SheetSkin
         Public Property DefaultStyle As StyleInfo
         Public Property SheetCornerStyle As StyleInfo
+        Public Property PrintInfo As PrintInfo
 
         Private _hGrid As GridLine
         Private _vGrid As GridLine
@@ -421,7 +427,7 @@ Namespace FarPoint.Win.Spread
             _vGrid = Nothing
             _activeRow = 0
             _activeColumn = 0
-            ResetPrintInfo()
+            PrintInfo = New PrintInfo
             Changed(True)
         End Sub
 
@@ -725,39 +731,17 @@ Namespace FarPoint.Win.Spread
             Return _columns(column).Locked
         End Function
 
-        Friend Function FontAt(ByVal row As Integer, ByVal column As Integer) As Font
-            Dim c As Cell = FindCell(row, column)
-            If c IsNot Nothing AndAlso c.Font IsNot Nothing Then Return c.Font
-            If _rows(row).Font IsNot Nothing Then Return _rows(row).Font
-            If _columns(column).Font IsNot Nothing Then Return _columns(column).Font
-            Return DefaultStyle.Font
-        End Function
-
-        Friend Function BackColorAt(ByVal row As Integer, ByVal column As Integer) As Color
-            Dim c As Cell = FindCell(row, column)
-            If c IsNot Nothing AndAlso Not c.BackColor.IsEmpty Then Return c.BackColor
-            Return DefaultStyle.BackColor
-        End Function
-
-        Friend Function ForeColorAt(ByVal row As Integer, ByVal column As Integer) As Color
-            Dim c As Cell = FindCell(row, column)
-            If c IsNot Nothing AndAlso Not c.ForeColor.IsEmpty Then Return c.ForeColor
-            Return DefaultStyle.ForeColor
-        End Function
-
-        Friend Function HAlignAt(ByVal row As Integer, ByVal column As Integer) As CellHorizontalAlignment
-            Dim c As Cell = FindCell(row, column)
-            If c IsNot Nothing AndAlso c.HorizontalAlignment <> CellHorizontalAlignment.General Then Return c.HorizontalAlignment
-            If _columns(column).HorizontalAlignment <> CellHorizontalAlignment.General Then Return _columns(column).HorizontalAlignment
-            Return DefaultStyle.HorizontalAlignment
-        End Function
-
-        Friend Function VAlignAt(ByVal row As Integer, ByVal column As Integer) As CellVerticalAlignment
-            Dim c As Cell = FindCell(row, column)
-            If c IsNot Nothing AndAlso c.VerticalAlignment <> CellVerticalAlignment.General Then Return c.VerticalAlignment
-            If _rows(row).VerticalAlignment <> CellVerticalAlignment.General Then Return _rows(row).VerticalAlignment
-            If _columns(column).VerticalAlignment <> CellVerticalAlignment.General Then Return _columns(column).VerticalAlignment
-            Return DefaultStyle.VerticalAlignment
+        ''' <summary>The style a cell is drawn with: each setting the cell's own, else its row's, its column's or the sheet's.</summary>
+        Friend Function StyleAt(ByVal row As Integer, ByVal column As Integer) As StyleInfo
+            Dim s As New StyleInfo
+            For Each o As StyleInfo In {FindCell(row, column), _rows(row), _columns(column), DefaultStyle}
+                If o Is Nothing Then Continue For
+                If s.BackColor.IsEmpty Then s.BackColor = o.BackColor
+                If s.ForeColor.IsEmpty Then s.ForeColor = o.ForeColor
+                If s.Font Is Nothing Then s.Font = o.Font
+                If s.HorizontalAlignment = CellHorizontalAlignment.General Then s.HorizontalAlignment = o.HorizontalAlignment
+            Next
+            Return s
         End Function
 
         Friend Shared Function FormatValue(ByVal v As Object) As String
