@@ -323,6 +323,20 @@ Namespace FarPoint.Win.Spread
             End Using
         End Sub
 
+        ''' <summary>A cell on paper: its background (when colours are printed), border and text (if any).</summary>
+        Private Sub DrawPrintCell(ByVal g As Graphics, ByVal rect As RectangleF, ByVal textRect As RectangleF, ByVal text As String, ByVal st As StyleInfo, ByVal showColor As Boolean, ByVal pen As Pen, ByVal fmt As StringFormat)
+            If showColor AndAlso Not st.BackColor.IsEmpty Then
+                Using b As New SolidBrush(st.BackColor)
+                    g.FillRectangle(b, rect)
+                End Using
+            End If
+            g.DrawRectangle(pen, rect.X, rect.Y, rect.Width, rect.Height)
+            If text Is Nothing Then Return
+            Using b As New SolidBrush(If(showColor AndAlso Not st.ForeColor.IsEmpty, st.ForeColor, Color.Black))
+                g.DrawString(text, If(st.Font, Me.Font), b, textRect, fmt)
+            End Using
+        End Sub
+
         Private Sub DrawPage(ByVal g As Graphics, ByVal rect As Rectangle, ByVal sh As SheetView, ByVal page As Integer)
             Dim lay As PageLayout = PrintLayout(g, rect, sh)
             Dim pages As Integer = lay.PageStarts.Count
@@ -347,17 +361,7 @@ Namespace FarPoint.Win.Spread
                         Dim sp As Rectangle = s.Item2
                         Dim cellRect As New RectangleF(lefts(sp.Left), y + sp.Top * rh, lefts(sp.Right) - lefts(sp.Left), sp.Height * rh)
                         If cellRect.Width <= 0 Then Continue For
-                        If pi.ShowColor AndAlso Not hs.BackColor.IsEmpty Then
-                            Using b As New SolidBrush(hs.BackColor)
-                                g.FillRectangle(b, cellRect)
-                            End Using
-                        End If
-                        g.DrawRectangle(pen, cellRect.X, cellRect.Y, cellRect.Width, cellRect.Height)
-                        If s.Item1 IsNot Nothing Then
-                            Using b As New SolidBrush(If(pi.ShowColor AndAlso Not hs.ForeColor.IsEmpty, hs.ForeColor, Color.Black))
-                                g.DrawString(s.Item1.Text, If(hs.Font, Me.Font), b, cellRect, fmt)
-                            End Using
-                        End If
+                        DrawPrintCell(g, cellRect, cellRect, If(s.Item1 Is Nothing, Nothing, s.Item1.Text), hs, pi.ShowColor, pen, fmt)
                     Next
                     y += lay.HeaderRowHeight
                 End If
@@ -374,16 +378,8 @@ Namespace FarPoint.Win.Spread
                         If Not sh.Columns(c).Visible Then Continue For
                         Dim cellRect As New RectangleF(lefts(c), y, lefts(c + 1) - lefts(c), h)
                         Dim st As StyleInfo = sh.StyleAt(r, c)
-                        If pi.ShowColor AndAlso Not st.BackColor.IsEmpty Then
-                            Using b As New SolidBrush(st.BackColor)
-                                g.FillRectangle(b, cellRect)
-                            End Using
-                        End If
-                        g.DrawRectangle(pen, cellRect.X, cellRect.Y, cellRect.Width, cellRect.Height)
                         fmt.Alignment = If(st.HorizontalAlignment = CellHorizontalAlignment.Center, StringAlignment.Center, If(st.HorizontalAlignment = CellHorizontalAlignment.Right, StringAlignment.Far, StringAlignment.Near))
-                        Using b As New SolidBrush(If(pi.ShowColor AndAlso Not st.ForeColor.IsEmpty, st.ForeColor, Color.Black))
-                            g.DrawString(sh.ShownText(r, c), If(st.Font, Me.Font), b, RectangleF.Inflate(cellRect, -2, -2), fmt)
-                        End Using
+                        DrawPrintCell(g, cellRect, RectangleF.Inflate(cellRect, -2, -2), sh.ShownText(r, c), st, pi.ShowColor, pen, fmt)
                     Next
                     y += h
                 Next

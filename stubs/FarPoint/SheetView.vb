@@ -205,18 +205,11 @@ Namespace FarPoint.Win.Spread
 
     Public Class ColumnCollection
         Private ReadOnly _list As List(Of Column)
-        Private ReadOnly _default As Column
+        Public ReadOnly Property [Default] As New Column(Nothing, -1)
 
         Friend Sub New(ByVal list As List(Of Column))
             _list = list
-            _default = New Column(Nothing, -1)
         End Sub
-
-        Public ReadOnly Property [Default]() As Column
-            Get
-                Return _default
-            End Get
-        End Property
 
         Default Public ReadOnly Property Item(ByVal index As Integer) As Column
             Get
@@ -231,18 +224,12 @@ Namespace FarPoint.Win.Spread
 
     Public Class RowCollection
         Private ReadOnly _sheet As SheetView
-        Private ReadOnly _default As Row
+        Public ReadOnly Property [Default] As Row
 
         Friend Sub New(ByVal sheet As SheetView)
             _sheet = sheet
-            _default = New Row(sheet, Nothing, True)
+            [Default] = New Row(sheet, Nothing, True)
         End Sub
-
-        Public ReadOnly Property [Default]() As Row
-            Get
-                Return _default
-            End Get
-        End Property
 
         Default Public ReadOnly Property Item(ByVal index As Integer) As Row
             Get
@@ -359,7 +346,6 @@ Namespace FarPoint.Win.Spread
         Private _stale As Boolean
         Private _activeRow As Integer
         Private _activeColumn As Integer
-        Private _operationMode As OperationMode = OperationMode.Normal
         Friend Owner As FpSpread
 
         Public Sub New()
@@ -375,39 +361,10 @@ Namespace FarPoint.Win.Spread
         Public Property DefaultStyle As StyleInfo
         Public Property SheetCornerStyle As StyleInfo
         Public Property PrintInfo As PrintInfo
-
-        Private _hGrid As GridLine
-        Private _vGrid As GridLine
-
-        Public Property HorizontalGridLine() As GridLine
-            Get
-                Return _hGrid
-            End Get
-            Set(ByVal value As GridLine)
-                _hGrid = value
-                Changed(True)
-            End Set
-        End Property
-
-        Public Property VerticalGridLine() As GridLine
-            Get
-                Return _vGrid
-            End Get
-            Set(ByVal value As GridLine)
-                _vGrid = value
-                Changed(True)
-            End Set
-        End Property
-
-        Public Property OperationMode() As OperationMode
-            Get
-                Return _operationMode
-            End Get
-            Set(ByVal value As OperationMode)
-                _operationMode = value
-                Changed(True)
-            End Set
-        End Property
+        ''' <summary>Set by the designers before EndInit, which redraws the sheet.</summary>
+        Public Property HorizontalGridLine As GridLine
+        Public Property VerticalGridLine As GridLine
+        Public Property OperationMode As OperationMode
 
         ''' <summary>Back to an empty unbound sheet with default settings (the designers call it first).</summary>
         Public Sub Reset()
@@ -423,8 +380,8 @@ Namespace FarPoint.Win.Spread
             _rowHeader = New SheetRowHeader
             DefaultStyle = New StyleInfo
             SheetCornerStyle = New StyleInfo
-            _hGrid = Nothing
-            _vGrid = Nothing
+            HorizontalGridLine = Nothing
+            VerticalGridLine = Nothing
             _activeRow = 0
             _activeColumn = 0
             PrintInfo = New PrintInfo
