@@ -144,7 +144,6 @@ Namespace FarPoint.Win.Spread
                                          flush()
                                          current = New Font(name, Math.Max(1, size), style, GraphicsUnit.Point)
                                      End Sub
-            If code Is Nothing Then code = ""
             Dim i As Integer = 0
             While i < code.Length
                 Dim ch As Char = code(i)
@@ -365,7 +364,6 @@ Namespace FarPoint.Win.Spread
                     Next
                     y += lay.HeaderRowHeight
                 End If
-                ' rows
                 For r As Integer = firstRow To lastRow
                     Dim h As Single = lay.RowHeights(r)
                     If lay.RowHeaderWidth > 0 Then

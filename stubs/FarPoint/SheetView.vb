@@ -273,21 +273,20 @@ Namespace FarPoint.Win.Spread
     End Class
 
     Public Class HeaderCellCollection
-        Private ReadOnly _map As New Dictionary(Of String, HeaderCell)
+        Private ReadOnly _map As New Dictionary(Of Point, HeaderCell)
 
         Public Function [Get](ByVal row As Integer, ByVal column As Integer) As HeaderCell
-            Dim key As String = row & "," & column
-            Dim c As HeaderCell = Nothing
-            If Not _map.TryGetValue(key, c) Then
+            Dim c As HeaderCell = Find(row, column)
+            If c Is Nothing Then
                 c = New HeaderCell
-                _map(key) = c
+                _map(New Point(column, row)) = c
             End If
             Return c
         End Function
 
         Friend Function Find(ByVal row As Integer, ByVal column As Integer) As HeaderCell
             Dim c As HeaderCell = Nothing
-            _map.TryGetValue(row & "," & column, c)
+            _map.TryGetValue(New Point(column, row), c)
             Return c
         End Function
     End Class
@@ -464,11 +463,10 @@ Namespace FarPoint.Win.Spread
         Friend Function CellAt(ByVal row As Integer, ByVal column As Integer) As Cell
             Sync()
             If row < 0 OrElse row >= _rows.Count OrElse column < 0 Then Return New Cell(Nothing, column)
-            Dim r As Row = _rows(row)
-            Dim c As Cell = Nothing
-            If Not r.CellMap.TryGetValue(column, c) Then
-                c = New Cell(r, column)
-                r.CellMap(column) = c
+            Dim c As Cell = FindCell(row, column)
+            If c Is Nothing Then
+                c = New Cell(_rows(row), column)
+                _rows(row).CellMap(column) = c
             End If
             Return c
         End Function
