@@ -27,48 +27,27 @@ Namespace AxSHDocVw
         Public Event ProgressChange(ByVal sender As Object, ByVal e As DWebBrowserEvents2_ProgressChangeEvent)
 
         ' History entries: address and posted text ("" when not a post).
-        Private historyUrl As New List(Of String)
-        Private historyPost As New List(Of String)
+        Private history As New List(Of String())
         Private index As Integer = -1
-
-        Private mOcxState As System.Windows.Forms.AxHost.State
-        Private mContainingControl As System.Windows.Forms.ContainerControl
 
         Public Sub New()
             Me.BackColor = Color.White
             Me.ResizeRedraw = True
         End Sub
 
-        Public Property OcxState() As System.Windows.Forms.AxHost.State
-            Get
-                Return mOcxState
-            End Get
-            Set(ByVal value As System.Windows.Forms.AxHost.State)
-                mOcxState = value
-            End Set
-        End Property
-
-        Public Property ContainingControl() As System.Windows.Forms.ContainerControl
-            Get
-                Return mContainingControl
-            End Get
-            Set(ByVal value As System.Windows.Forms.ContainerControl)
-                mContainingControl = value
-            End Set
-        End Property
+        Public Property OcxState As System.Windows.Forms.AxHost.State
+        Public Property ContainingControl As System.Windows.Forms.ContainerControl
 
         Public ReadOnly Property LocationURL() As String
             Get
-                If index < 0 Then Return ""
-                Return historyUrl(index)
+                Return If(index < 0, "", history(index)(0))
             End Get
         End Property
 
         ' The form data posted to the shown address, as text; "" when it was not a post.
         Public ReadOnly Property PostText() As String
             Get
-                If index < 0 Then Return ""
-                Return historyPost(index)
+                Return If(index < 0, "", history(index)(1))
             End Get
         End Property
 
@@ -78,22 +57,14 @@ Namespace AxSHDocVw
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
 
-        ' PostData is a byte array (or a string) of form data; flags, target frame and headers are not used.
+        ' PostData is a byte array of form data; flags, target frame and headers are not used.
         Public Sub Navigate(ByVal URL As String, Optional ByRef Flags As Object = Nothing, Optional ByRef TargetFrameName As Object = Nothing, _
                             Optional ByRef PostData As Object = Nothing, Optional ByRef Headers As Object = Nothing)
             Dim post As String = ""
-            If TypeOf PostData Is Byte() Then
-                post = System.Text.Encoding.ASCII.GetString(DirectCast(PostData, Byte()))
-            ElseIf TypeOf PostData Is String Then
-                post = CStr(PostData)
-            End If
-            If index < historyUrl.Count - 1 Then
-                historyUrl.RemoveRange(index + 1, historyUrl.Count - index - 1)
-                historyPost.RemoveRange(index + 1, historyPost.Count - index - 1)
-            End If
-            historyUrl.Add(If(URL, ""))
-            historyPost.Add(post)
-            index = historyUrl.Count - 1
+            If TypeOf PostData Is Byte() Then post = System.Text.Encoding.ASCII.GetString(DirectCast(PostData, Byte()))
+            history.RemoveRange(index + 1, history.Count - index - 1)
+            history.Add({If(URL, ""), post})
+            index = history.Count - 1
             Show_Page()
         End Sub
 
@@ -104,7 +75,7 @@ Namespace AxSHDocVw
         End Sub
 
         Public Sub GoForward()
-            If index >= historyUrl.Count - 1 Then Throw New InvalidOperationException("No later page in the history.")
+            If index >= history.Count - 1 Then Throw New InvalidOperationException("No later page in the history.")
             index += 1
             Show_Page()
         End Sub

@@ -23,11 +23,6 @@ Namespace SoftwareFX.ChartFX.Lite
         Private legends As New List(Of String)
         Private nValuesCount As Integer = 0
 
-        Private mGallery As Gallery = Gallery.Lines
-        Private mToolBar As Boolean
-        Private mSerLegBox As Boolean
-        Private mPointLabels As Boolean
-
         Private Shared ReadOnly SeriesColors() As Color = {Color.RoyalBlue, Color.OrangeRed, Color.SeaGreen, Color.DarkOrchid, Color.Goldenrod}
 
         Public Sub New()
@@ -65,45 +60,11 @@ Namespace SoftwareFX.ChartFX.Lite
             End Set
         End Property
 
-        Public Property Gallery() As Gallery
-            Get
-                Return mGallery
-            End Get
-            Set(ByVal value As Gallery)
-                mGallery = value
-                Invalidate()
-            End Set
-        End Property
-
-        ' Kept only: this chart has no toolbar.
-        Public Property ToolBar() As Boolean
-            Get
-                Return mToolBar
-            End Get
-            Set(ByVal value As Boolean)
-                mToolBar = value
-            End Set
-        End Property
-
-        Public Property SerLegBox() As Boolean
-            Get
-                Return mSerLegBox
-            End Get
-            Set(ByVal value As Boolean)
-                mSerLegBox = value
-                Invalidate()
-            End Set
-        End Property
-
-        Public Property PointLabels() As Boolean
-            Get
-                Return mPointLabels
-            End Get
-            Set(ByVal value As Boolean)
-                mPointLabels = value
-                Invalidate()
-            End Set
-        End Property
+        ' Kept only: this chart draws lines and has no toolbar.
+        Public Property Gallery As Gallery
+        Public Property ToolBar As Boolean
+        Public Property SerLegBox As Boolean
+        Public Property PointLabels As Boolean
 
         Public Sub OpenData(ByVal kind As COD, ByVal nSeriesCount As Integer, ByVal nPoints As Integer)
             NSeries = nSeriesCount
@@ -137,32 +98,35 @@ Namespace SoftwareFX.ChartFX.Lite
 
         Public Property SerLeg(ByVal series As Integer) As String
             Get
-                If series >= serLegs.Count Then Return ""
-                Return serLegs(series)
+                Return TextAt(serLegs, series)
             End Get
             Set(ByVal v As String)
-                While serLegs.Count <= series
-                    serLegs.Add("")
-                End While
-                serLegs(series) = v
-                Invalidate()
+                SetTextAt(serLegs, series, v)
             End Set
         End Property
 
         Public Property Legend(ByVal point As Integer) As String
             Get
-                If point >= legends.Count Then Return ""
-                Return legends(point)
+                Return TextAt(legends, point)
             End Get
             Set(ByVal v As String)
-                While legends.Count <= point
-                    legends.Add("")
-                End While
-                legends(point) = v
+                SetTextAt(legends, point, v)
                 If point >= nValuesCount Then NValues = point + 1
-                Invalidate()
             End Set
         End Property
+
+        Private Shared Function TextAt(ByVal list As List(Of String), ByVal i As Integer) As String
+            Return If(i < list.Count, list(i), "")
+        End Function
+
+        ' Texts not set below i are "".
+        Private Sub SetTextAt(ByVal list As List(Of String), ByVal i As Integer, ByVal v As String)
+            While list.Count <= i
+                list.Add("")
+            End While
+            list(i) = v
+            Invalidate()
+        End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
             MyBase.OnPaint(e)
@@ -183,7 +147,7 @@ Namespace SoftwareFX.ChartFX.Lite
             If hi = lo Then hi = lo + 1
 
             Dim legendHeight As Integer = 0
-            If mSerLegBox AndAlso serLegs.Count > 0 Then legendHeight = font.Height + 8
+            If SerLegBox AndAlso serLegs.Count > 0 Then legendHeight = font.Height + 8
             Dim plot As New Rectangle(50, 10, Math.Max(1, Width - 60), Math.Max(1, Height - 20 - legendHeight - font.Height * 2))
 
             Using axisPen As New Pen(Color.Gray)
@@ -218,7 +182,7 @@ Namespace SoftwareFX.ChartFX.Lite
                                 g.DrawLine(pen, xOf(p), yOf(v), xOf(p + 1), yOf(values(s)(p + 1)))
                             End If
                             g.FillEllipse(brush, xOf(p) - 3, yOf(v) - 3, 6, 6)
-                            If mPointLabels AndAlso p Mod every = 0 Then
+                            If PointLabels AndAlso p Mod every = 0 Then
                                 g.DrawString(v.ToString("0.#"), font, brush, xOf(p) + 2, yOf(v) - font.Height)
                             End If
                         Next

@@ -22,7 +22,7 @@ Namespace QR_Encode_Class
             End Select
             Dim version As Integer = nVersion
             If version < 1 OrElse version > 40 Then version = -1
-            If strSource Is Nothing OrElse strSource = "" Then Return 1
+            If strSource = "" Then Return 1
 
             Dim data As QRCoder.QRCodeData
             Using gen As New QRCoder.QRCodeGenerator

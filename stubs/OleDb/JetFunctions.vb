@@ -7,64 +7,59 @@ Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb
 
-    Friend NotInheritable Class JetFunctions
+    ''' <summary>
+    ''' The base of the functions: a null date (the last argument) gives null.
+    ''' </summary>
+    Friend MustInherit Class JetFunctions
+        Inherits SqliteFunction
 
-        Private Shared blnDone As Boolean
+        Private Const DateFormat As String = "yyyy-MM-dd HH:mm:ss"
 
         Friend Shared Sub Register()
-            If blnDone Then Exit Sub
             SqliteFunction.RegisterFunction(GetType(JetCDate))
             SqliteFunction.RegisterFunction(GetType(JetYear))
             SqliteFunction.RegisterFunction(GetType(JetMonth))
             SqliteFunction.RegisterFunction(GetType(JetDateAdd))
-            blnDone = True
         End Sub
 
         Friend Shared Function ToText(ByVal d As DateTime) As String
-            Return d.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
+            Return d.ToString(DateFormat, CultureInfo.InvariantCulture)
         End Function
 
-        ''' <summary>
-        ''' Stored text, or date text in the current culture as the program builds it ("2026/12/15"),
-        ''' as a Date; Nothing for null.
-        ''' </summary>
-        Friend Shared Function ToDate(ByVal value As Object) As Object
-            If value Is Nothing OrElse IsDBNull(value) Then Return Nothing
-            If TypeOf value Is DateTime Then Return value
+        Protected MustOverride Function Apply(ByVal d As DateTime, ByVal args() As Object) As Object
+
+        ' The date is stored text, or date text in the current culture as the program builds it ("2026/12/15").
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            Dim v As Object = args(args.Length - 1)
+            If v Is Nothing OrElse IsDBNull(v) Then Return DBNull.Value
             Dim d As DateTime
-            If DateTime.TryParseExact(CStr(value), "yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return d
-            Return CDate(value)
+            If Not (TypeOf v Is String AndAlso DateTime.TryParseExact(CStr(v), DateFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d)) Then d = CDate(v)
+            Return Apply(d, args)
         End Function
 
     End Class
 
     <SqliteFunction(Name:="CDate", Arguments:=1, FuncType:=FunctionType.Scalar)>
     Friend Class JetCDate
-        Inherits SqliteFunction
-        Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Dim d As Object = JetFunctions.ToDate(args(0))
-            If d Is Nothing Then Return DBNull.Value
-            Return JetFunctions.ToText(CDate(d))
+        Inherits JetFunctions
+        Protected Overrides Function Apply(ByVal d As DateTime, ByVal args() As Object) As Object
+            Return ToText(d)
         End Function
     End Class
 
     <SqliteFunction(Name:="Year", Arguments:=1, FuncType:=FunctionType.Scalar)>
     Friend Class JetYear
-        Inherits SqliteFunction
-        Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Dim d As Object = JetFunctions.ToDate(args(0))
-            If d Is Nothing Then Return DBNull.Value
-            Return CLng(CDate(d).Year)
+        Inherits JetFunctions
+        Protected Overrides Function Apply(ByVal d As DateTime, ByVal args() As Object) As Object
+            Return CLng(d.Year)
         End Function
     End Class
 
     <SqliteFunction(Name:="Month", Arguments:=1, FuncType:=FunctionType.Scalar)>
     Friend Class JetMonth
-        Inherits SqliteFunction
-        Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Dim d As Object = JetFunctions.ToDate(args(0))
-            If d Is Nothing Then Return DBNull.Value
-            Return CLng(CDate(d).Month)
+        Inherits JetFunctions
+        Protected Overrides Function Apply(ByVal d As DateTime, ByVal args() As Object) As Object
+            Return CLng(d.Month)
         End Function
     End Class
 
@@ -73,11 +68,10 @@ Namespace Global.System.Data.OleDb
     ''' </summary>
     <SqliteFunction(Name:="DateAdd", Arguments:=3, FuncType:=FunctionType.Scalar)>
     Friend Class JetDateAdd
-        Inherits SqliteFunction
-        Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Dim d As Object = JetFunctions.ToDate(args(2))
-            If d Is Nothing OrElse IsDBNull(args(1)) Then Return DBNull.Value
-            Return JetFunctions.ToText(DateAdd(CStr(args(0)), CDbl(args(1)), CDate(d)))
+        Inherits JetFunctions
+        Protected Overrides Function Apply(ByVal d As DateTime, ByVal args() As Object) As Object
+            If IsDBNull(args(1)) Then Return DBNull.Value
+            Return ToText(DateAdd(CStr(args(0)), CDbl(args(1)), d))
         End Function
     End Class
 

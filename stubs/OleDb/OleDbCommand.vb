@@ -11,14 +11,6 @@ Namespace Global.System.Data.OleDb
     Public NotInheritable Class OleDbCommand
         Inherits DbCommand
 
-        Private strText As String = ""
-        Private conn As OleDbConnection
-        Private ReadOnly params As New OleDbParameterCollection
-        Private intTimeout As Integer = 30
-        Private cmdType As CommandType = CommandType.Text
-        Private rowSource As UpdateRowSource = UpdateRowSource.Both
-        Private blnVisible As Boolean = True
-
         Public Sub New()
         End Sub
 
@@ -27,78 +19,26 @@ Namespace Global.System.Data.OleDb
             Me.Connection = connection
         End Sub
 
-        Public Overrides Property CommandText() As String
-            Get
-                Return strText
-            End Get
-            Set(ByVal Value As String)
-                strText = If(Value, "")
-            End Set
-        End Property
-
-        Public Shadows Property Connection() As OleDbConnection
-            Get
-                Return conn
-            End Get
-            Set(ByVal Value As OleDbConnection)
-                conn = Value
-            End Set
-        End Property
-
-        Public Shadows ReadOnly Property Parameters() As OleDbParameterCollection
-            Get
-                Return params
-            End Get
-        End Property
-
-        Public Overrides Property CommandTimeout() As Integer
-            Get
-                Return intTimeout
-            End Get
-            Set(ByVal Value As Integer)
-                intTimeout = Value
-            End Set
-        End Property
-
-        Public Overrides Property CommandType() As CommandType
-            Get
-                Return cmdType
-            End Get
-            Set(ByVal Value As CommandType)
-                cmdType = Value
-            End Set
-        End Property
-
-        Public Overrides Property UpdatedRowSource() As UpdateRowSource
-            Get
-                Return rowSource
-            End Get
-            Set(ByVal Value As UpdateRowSource)
-                rowSource = Value
-            End Set
-        End Property
-
-        Public Overrides Property DesignTimeVisible() As Boolean
-            Get
-                Return blnVisible
-            End Get
-            Set(ByVal Value As Boolean)
-                blnVisible = Value
-            End Set
-        End Property
+        Public Overrides Property CommandText As String = ""
+        Public Shadows Property Connection As OleDbConnection
+        Public Overrides Property CommandTimeout As Integer = 30
+        Public Overrides Property CommandType As CommandType = CommandType.Text
+        Public Overrides Property UpdatedRowSource As UpdateRowSource = UpdateRowSource.Both
+        Public Overrides Property DesignTimeVisible As Boolean = True
+        Public Shadows ReadOnly Property Parameters As New OleDbParameterCollection
 
         Protected Overrides Property DbConnection() As DbConnection
             Get
-                Return conn
+                Return Connection
             End Get
             Set(ByVal Value As DbConnection)
-                conn = CType(Value, OleDbConnection)
+                Connection = CType(Value, OleDbConnection)
             End Set
         End Property
 
         Protected Overrides ReadOnly Property DbParameterCollection() As DbParameterCollection
             Get
-                Return params
+                Return Parameters
             End Get
         End Property
 
@@ -138,13 +78,13 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Function ToSqlite() As SqliteCommand
-            If conn Is Nothing OrElse conn.State <> ConnectionState.Open Then
+            If Connection Is Nothing OrElse Connection.State <> ConnectionState.Open Then
                 Throw New InvalidOperationException("The connection is not open.")
             End If
-            Dim cmd As New SqliteCommand(ToSqliteText(strText), conn.Inner)
-            cmd.CommandTimeout = intTimeout
+            Dim cmd As New SqliteCommand(ToSqliteText(CommandText), Connection.Inner)
+            cmd.CommandTimeout = CommandTimeout
             Dim i As Integer = 0
-            For Each p As OleDbParameter In params
+            For Each p As OleDbParameter In Parameters
                 i += 1
                 Dim v As Object = p.Value
                 If v Is Nothing Then v = DBNull.Value

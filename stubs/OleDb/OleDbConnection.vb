@@ -9,8 +9,11 @@ Namespace Global.System.Data.OleDb
     Public NotInheritable Class OleDbConnection
         Inherits DbConnection
 
-        Private strConn As String = ""
         Friend Inner As SqliteConnection
+
+        Shared Sub New()
+            JetFunctions.Register()
+        End Sub
 
         Public Sub New()
         End Sub
@@ -19,19 +22,11 @@ Namespace Global.System.Data.OleDb
             Me.ConnectionString = connectionString
         End Sub
 
-        Public Overrides Property ConnectionString() As String
-            Get
-                Return strConn
-            End Get
-            Set(ByVal Value As String)
-                strConn = If(Value, "")
-            End Set
-        End Property
+        Public Overrides Property ConnectionString As String = ""
 
         Public Overrides ReadOnly Property DataSource() As String
             Get
-                Dim b As New DbConnectionStringBuilder
-                b.ConnectionString = strConn
+                Dim b As New DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
                 If b.ContainsKey("Data Source") Then Return CStr(b("Data Source"))
                 Return ""
             End Get
@@ -60,7 +55,6 @@ Namespace Global.System.Data.OleDb
             If State = ConnectionState.Open Then
                 Throw New InvalidOperationException("The connection is already open.")
             End If
-            JetFunctions.Register()
             ' FailIfMissing: a missing diary.mdb is an error, not a new empty file.
             Inner = New SqliteConnection("Data Source=" & DataSource & ";FailIfMissing=True")
             Inner.Open()

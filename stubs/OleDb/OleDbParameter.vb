@@ -15,141 +15,37 @@ Namespace Global.System.Data.OleDb
     Public NotInheritable Class OleDbParameter
         Inherits DbParameter
 
-        Private strName As String = ""
-        Private oleType As OleDbType = OleDbType.VarWChar
-        Private intSize As Integer
-        Private paramDirection As ParameterDirection = ParameterDirection.Input
-        Private blnNullable As Boolean
-        Private strColumn As String = ""
-        Private blnNullMapping As Boolean
-        Private rowVersion As DataRowVersion = DataRowVersion.Current
-        Private objValue As Object
-
         Public Sub New()
         End Sub
 
         Public Sub New(ByVal name As String, ByVal dataType As OleDbType, ByVal size As Integer, ByVal srcColumn As String)
-            strName = name
-            oleType = dataType
-            intSize = size
-            strColumn = srcColumn
+            ParameterName = name
+            DbType = If(dataType = OleDbType.Integer, DbType.Int32, If(dataType = OleDbType.VarWChar, DbType.String, DbType.DateTime))
+            Me.Size = size
+            SourceColumn = srcColumn
         End Sub
 
         Public Sub New(ByVal parameterName As String, ByVal dbType As OleDbType, ByVal size As Integer, ByVal direction As ParameterDirection, ByVal isNullable As Boolean, ByVal precision As Byte, ByVal scale As Byte, ByVal srcColumn As String, ByVal srcVersion As DataRowVersion, ByVal value As Object)
             Me.New(parameterName, dbType, size, srcColumn)
-            paramDirection = direction
-            blnNullable = isNullable
-            rowVersion = srcVersion
-            objValue = value
+            Me.Direction = direction
+            Me.IsNullable = isNullable
+            SourceVersion = srcVersion
+            Me.Value = value
         End Sub
 
-        Public Property OleDbType() As OleDbType
-            Get
-                Return oleType
-            End Get
-            Set(ByVal Value As OleDbType)
-                oleType = Value
-            End Set
-        End Property
-
-        Public Overrides Property DbType() As DbType
-            Get
-                Select Case oleType
-                    Case OleDbType.Integer
-                        Return DbType.Int32
-                    Case OleDbType.Date, OleDbType.DBDate
-                        Return DbType.DateTime
-                    Case Else
-                        Return DbType.String
-                End Select
-            End Get
-            Set(ByVal Value As DbType)
-                Select Case Value
-                    Case DbType.Int32
-                        oleType = OleDbType.Integer
-                    Case DbType.DateTime, DbType.Date
-                        oleType = OleDbType.Date
-                    Case Else
-                        oleType = OleDbType.VarWChar
-                End Select
-            End Set
-        End Property
+        Public Overrides Property DbType As DbType = DbType.String
+        Public Overrides Property Direction As ParameterDirection = ParameterDirection.Input
+        Public Overrides Property IsNullable As Boolean
+        Public Overrides Property ParameterName As String = ""
+        Public Overrides Property Size As Integer
+        Public Overrides Property SourceColumn As String = ""
+        Public Overrides Property SourceColumnNullMapping As Boolean
+        Public Overrides Property SourceVersion As DataRowVersion = DataRowVersion.Current
+        Public Overrides Property Value As Object
 
         Public Overrides Sub ResetDbType()
-            oleType = OleDbType.VarWChar
+            DbType = DbType.String
         End Sub
-
-        Public Overrides Property Direction() As ParameterDirection
-            Get
-                Return paramDirection
-            End Get
-            Set(ByVal Value As ParameterDirection)
-                paramDirection = Value
-            End Set
-        End Property
-
-        Public Overrides Property IsNullable() As Boolean
-            Get
-                Return blnNullable
-            End Get
-            Set(ByVal Value As Boolean)
-                blnNullable = Value
-            End Set
-        End Property
-
-        Public Overrides Property ParameterName() As String
-            Get
-                Return strName
-            End Get
-            Set(ByVal Value As String)
-                strName = If(Value, "")
-            End Set
-        End Property
-
-        Public Overrides Property Size() As Integer
-            Get
-                Return intSize
-            End Get
-            Set(ByVal Value As Integer)
-                intSize = Value
-            End Set
-        End Property
-
-        Public Overrides Property SourceColumn() As String
-            Get
-                Return strColumn
-            End Get
-            Set(ByVal Value As String)
-                strColumn = If(Value, "")
-            End Set
-        End Property
-
-        Public Overrides Property SourceColumnNullMapping() As Boolean
-            Get
-                Return blnNullMapping
-            End Get
-            Set(ByVal Value As Boolean)
-                blnNullMapping = Value
-            End Set
-        End Property
-
-        Public Overrides Property SourceVersion() As DataRowVersion
-            Get
-                Return rowVersion
-            End Get
-            Set(ByVal Value As DataRowVersion)
-                rowVersion = Value
-            End Set
-        End Property
-
-        Public Overrides Property Value() As Object
-            Get
-                Return objValue
-            End Get
-            Set(ByVal Value As Object)
-                objValue = Value
-            End Set
-        End Property
 
     End Class
 
@@ -183,24 +79,6 @@ Namespace Global.System.Data.OleDb
         Public Overrides ReadOnly Property SyncRoot() As Object
             Get
                 Return items
-            End Get
-        End Property
-
-        Public Overrides ReadOnly Property IsFixedSize() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Public Overrides ReadOnly Property IsReadOnly() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Public Overrides ReadOnly Property IsSynchronized() As Boolean
-            Get
-                Return False
             End Get
         End Property
 
