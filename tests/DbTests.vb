@@ -80,31 +80,4 @@ Public Class DbTests
         Assert.Equal("leap day", ago(""))
         Assert.True(IsDBNull(ago("other field")))
     End Sub
-
-    <Fact>
-    Public Sub Master_row_is_added_changed_and_deleted_through_the_designers_adapter()
-        FreshDb()
-        Dim w As New farm_diary.wf_weather
-        w.Connection.ConnectionString = New farm_diary.c_dbinfo().f_dbinfo()
-        Dim t As DataTable = w.Ds_weather.m_weather
-        w.DbAdapter.Fill(w.Ds_weather)
-        Assert.Equal(0, t.Rows.Count)
-        Dim r As DataRow = t.NewRow
-        r("weather_name") = "雨"
-        t.Rows.Add(r)
-        w.DbAdapter.Update(w.Ds_weather)
-        Dim code As Integer = CInt(Rows("select weather_cd from m_weather where weather_name = '雨'")(0)(0))
-        Assert.Equal(1, code)
-        t.Clear()
-        w.DbAdapter.Fill(w.Ds_weather)
-        t.Rows(0)("weather_name") = "大雨"
-        t.Rows(0)("koshin_dt") = #12/15/2026#
-        w.DbAdapter.Update(w.Ds_weather)
-        Dim c As DataRow = Rows("select * from m_weather where weather_cd = 1")(0)
-        Assert.Equal({"大雨", CObj(#12/15/2026#)}, {c("weather_name"), c("koshin_dt")})
-        t.Rows(0).Delete()
-        w.DbAdapter.Update(w.Ds_weather)
-        Assert.Equal(1, Rows("select * from m_weather").Count)
-        w.Dispose()
-    End Sub
 End Class

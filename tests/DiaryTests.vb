@@ -2,14 +2,6 @@ Imports farm_diary
 
 Public Class DiaryTests
 
-    ''' <summary>The month list as the program opens it, inside f_mdi.</summary>
-    Private Shared Function OpenTop() As wf_top
-        Dim mdi As New f_mdi
-        mdi.Show()
-        Pump()
-        Return mdi.MdiChildren.OfType(Of wf_top).Single()
-    End Function
-
     ''' <summary>Chooses in the month list's combos as a user does: the cell takes the item, then ComboCloseUp.</summary>
     Private Shared Sub Choose(ByVal top As wf_top, ByVal year As String, ByVal month As String, ByVal field As String)
         top.FpSpread1_Sheet1.Cells(0, 1).Text = year
@@ -17,10 +9,6 @@ Public Class DiaryTests
         top.FpSpread1_Sheet1.Cells(0, 6).Text = field
         CallPrivate(top, "FpSpread1_ComboCloseUp", top.FpSpread1, Nothing)
     End Sub
-
-    Private Shared Function DateButton(ByVal top As wf_top, ByVal row As Integer) As String
-        Return DirectCast(top.FpSpread2_Sheet1.Cells(row, 0).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Text
-    End Function
 
     Private Shared Function OpenEntry() As wf_diary_entry
         Dim top As wf_top = OpenTop()
@@ -31,25 +19,6 @@ Public Class DiaryTests
     Private Shared Function Titles() As String()
         Return Rows("select title from t_diary order by diary_dt").Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray()
     End Function
-
-    <Fact>
-    Public Sub Month_list_shows_an_entry_in_its_days_row_with_the_weekday()
-        FreshDb()
-        Masters()
-        Entry(#2/28/2024#, 1, "Planting", "40 seedlings")
-        Entry(#2/28/2023#, 1, "", "last year")
-        Entry(#2/29/2024#, 2, "Other field", "")
-        Dim top As wf_top = OpenTop()
-        Choose(top, "2024", "2", "トマト")
-        With top.FpSpread2_Sheet1
-            Assert.Equal(29, .RowCount)
-            Assert.Equal("2024/02/01(木)", DateButton(top, 0))
-            Assert.Equal("2024/02/28(水)", DateButton(top, 27))
-            Assert.Equal({"晴れ", "Planting", "40 seedlings", "last year"}, {.Cells(27, 1).Value, .Cells(27, 2).Value, .Cells(27, 3).Value, .Cells(27, 4).Value})
-            Assert.Null(.Cells(28, 2).Value)
-        End With
-        top.MdiParent.Close()
-    End Sub
 
     <Fact>
     Public Sub Date_button_opens_the_entry_with_date_and_field_locked()
@@ -187,7 +156,7 @@ Public Class DiaryTests
         With top.FpSpread2_Sheet1
             Assert.Equal(2, .RowCount)
             Assert.Equal({"Sowing", "Seedlings"}, {.Cells(0, 2).Value, .Cells(1, 2).Value})
-            Assert.Equal("2026/12/15(火)", DateButton(top, 1))
+            Assert.Equal("2026/12/15(火)", DirectCast(.Cells(1, 0).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Text)
         End With
         top.MdiParent.Close()
     End Sub

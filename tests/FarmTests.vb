@@ -1,29 +1,10 @@
 
 Public Class FarmTests
-    Private Shared ReadOnly Dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
-
-    ''' <summary>Starts the program behind the trial check.</summary>
-    Friend Shared Function Start(ByVal d As Dialogs) As farm_diary.f_mdi
-        StartTests.ClearTrial()
-        Assert.True(StartTests.Trial(d))
-        Dim mdi As New farm_diary.f_mdi
-        mdi.Show()
-        Pump()
-        Return mdi
-    End Function
-
     ''' <summary>Opens 農園情報 from the month list.</summary>
     Private Shared Function OpenFarm(ByVal mdi As farm_diary.f_mdi) As farm_diary.wf_farm
-        Click(mdi.MdiChildren.OfType(Of farm_diary.wf_top).Single(), "b_farm")
+        Click(TopOf(mdi), "b_farm")
         Return mdi.MdiChildren.OfType(Of farm_diary.wf_farm).Single()
     End Function
-
-    Friend Shared Sub CloseAll()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Close()
-        Next
-        Pump()
-    End Sub
 
     <Fact>
     Public Sub Farm_row_saves_on_update_and_close_and_loads_back()
@@ -31,7 +12,7 @@ Public Class FarmTests
         Sql("delete from m_farm")
         Using d As New Dialogs
             Try
-                Dim mdi As farm_diary.f_mdi = Start(d)
+                Dim mdi As farm_diary.f_mdi = Start()
                 Dim farm As farm_diary.wf_farm = OpenFarm(mdi)
                 Assert.Equal("http://", farm.url1.Text)
                 Assert.Equal("", farm.farm_name.Text)
@@ -67,7 +48,7 @@ Public Class FarmTests
         Next
         Using d As New Dialogs
             Try
-                Dim farm As farm_diary.wf_farm = OpenFarm(Start(d))
+                Dim farm As farm_diary.wf_farm = OpenFarm(Start())
                 farm.farm_name.Text = "山田農園"
                 farm.tel.Text = "029-123-4567"
                 farm.toroku_no.Text = "123"

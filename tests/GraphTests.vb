@@ -1,25 +1,13 @@
 Imports FarPoint.Win.Spread
 
-''' <summary>Data and screens shared by the graph and web tests.</summary>
-Public Module GraphData
-    ''' <summary>Opens the main window and clicks a button of its menu; returns the ondoglaph it opens.</summary>
-    Public Function OpenGraph(ByVal mdi As farm_diary.f_mdi, ByVal button As String) As farm_diary.ondoglaph
-        mdi.Show()
-        Pump()
-        Click(mdi.MdiChildren.OfType(Of farm_diary.wf_top).Single(), button)
-        Pump()
-        Return mdi.MdiChildren.OfType(Of farm_diary.ondoglaph).Single()
-    End Function
-End Module
-
 Public Class GraphTests
     Private Shared Sub Entry(ByVal d As Date, ByVal place As Integer, ByVal max As Double, ByVal min As Double, ByVal sun As Object)
         Sql("insert into t_diary (diary_dt, place_cd, weather_cd, kion_max, kion_min, sitsudo) values (@p0, @p1, 0, @p2, @p3, @p4)",
-            d.ToString("yyyy-MM-dd HH:mm:ss"), place, max, min, sun)
+            d, place, max, min, sun)
     End Sub
 
     Private Shared Sub ChooseField(ByVal g As farm_diary.ondoglaph, ByVal row As Integer)
-        CallPrivate(g.FpSpread1.Controls.OfType(Of DataGridView).Single(), "OnCellClick", New DataGridViewCellEventArgs(0, row))
+        CallPrivate(Grid(g.FpSpread1), "OnCellClick", New DataGridViewCellEventArgs(0, row))
         Pump(50)
     End Sub
 
@@ -33,9 +21,8 @@ Public Class GraphTests
         Entry(first.AddMonths(1).AddDays(-1), 1, 22, 12, 6)
         Entry(first.AddMonths(1), 1, 30, 20, 9)
         Entry(first.AddDays(3), 2, 40, 30, 9)
-        Dim mdi As New farm_diary.f_mdi
         Try
-            Dim g As farm_diary.ondoglaph = OpenGraph(mdi, "b_kion_glph")
+            Dim g As farm_diary.ondoglaph = OpenGraph("b_kion_glph")
             Assert.Equal({"畑", "田"}, {g.FpSpread1_Sheet1.Cells(0, 0).Text, g.FpSpread1_Sheet1.Cells(1, 0).Text})
 
             ChooseField(g, 0)
@@ -61,7 +48,7 @@ Public Class GraphTests
             Assert.Equal(1, g.FpSpread2_Sheet1.RowCount)
             Assert.Equal(Color.FromKnownColor(KnownColor.Control).ToArgb, cells.ButtonColor.ToArgb)
         Finally
-            mdi.Close()
+            CloseAll()
         End Try
     End Sub
 
@@ -74,9 +61,8 @@ Public Class GraphTests
         Dim upper As String = IO.Path.Combine(IO.Path.GetTempPath(), "ondo_test2.CSV")
         IO.File.Delete(csv)
         IO.File.Delete(upper)
-        Dim mdi As New farm_diary.f_mdi
         Try
-            Dim g As farm_diary.ondoglaph = OpenGraph(mdi, "b_kion_glph")
+            Dim g As farm_diary.ondoglaph = OpenGraph("b_kion_glph")
             ChooseField(g, 0)
             Using d As New Dialogs
                 d.Files.Enqueue(csv)
@@ -87,7 +73,7 @@ Public Class GraphTests
             Assert.Equal(Today.ToString("yyyy/MM/dd") & ",21.5,9,4", IO.File.ReadAllText(csv).Trim())
             Assert.False(IO.File.Exists(upper))
         Finally
-            mdi.Close()
+            CloseAll()
         End Try
     End Sub
 End Class

@@ -2,11 +2,6 @@ Imports farm_diary
 
 Public Class GridTests
 
-    Private Shared Function Grid(ByVal fp As FarPoint.Win.Spread.FpSpread) As DataGridView
-        Pump(100)
-        Return DirectCast(fp.Controls(0), DataGridView)
-    End Function
-
     ''' <summary>Picks an item in a combo cell as a user does: opens its editor, chooses, closes the list.</summary>
     Private Shared Sub Choose(ByVal fp As FarPoint.Win.Spread.FpSpread, ByVal c As Integer, ByVal item As String)
         Dim g As DataGridView = Grid(fp)
@@ -20,39 +15,35 @@ Public Class GridTests
         Pump(100)
     End Sub
 
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        Dim db As New c_dbinfo
-        db.f_dbinfo()
-        Return db.GetScalar(sql)
-    End Function
-
-    Private Shared Function OpenTop() As wf_top
-        Dim mdi As New f_mdi
-        mdi.Show()
-        Pump()
-        Return mdi.MdiChildren.OfType(Of wf_top).Single()
-    End Function
+    ''' <summary>Types text into a cell through the grid's editing control.</summary>
+    Private Shared Sub Type(ByVal g As DataGridView, ByVal c As Integer, ByVal r As Integer, ByVal text As String)
+        g.Focus()
+        g.CurrentCell = g(c, r)
+        Pump(100)
+        If Not g.IsCurrentCellInEditMode Then g.BeginEdit(True)
+        g.EditingControl.Text = text
+        Assert.True(g.EndEdit())
+    End Sub
 
     Private Shared Sub Seed()
         FreshDb()
-        Sql("INSERT INTO m_place (place_cd, place_name) VALUES (1, '田んぼ'), (2, '畑')")
-        Sql("INSERT INTO m_weather (weather_cd, weather_name) VALUES (1, '晴れ')")
-        For Each e As String() In {New String() {"2024-02-03", "1", "田起こし"}, New String() {"2024-02-29", "1", "畦塗り"},
-                                   New String() {"2024-02-10", "2", "大根"}, New String() {"2023-02-03", "1", "去年"}}
-            Sql("INSERT INTO t_diary (diary_dt, place_cd, weather_cd, title, kiji) VALUES (@p0, @p1, 1, @p2, @p2)", e(0) & " 00:00:00", CInt(e(1)), e(2))
-        Next
+        Masters()
+        Entry(#2/3/2024#, 1, "田起こし", "田起こし")
+        Entry(#2/29/2024#, 1, "畦塗り", "畦塗り")
+        Entry(#2/10/2024#, 2, "大根", "大根")
+        Entry(#2/3/2023#, 1, "去年", "去年")
     End Sub
 
     <Fact>
-    Public Sub Month_list_fills_every_day_with_the_entries_in_place()
+    Public Sub Month_list_follows_the_combos_with_a_row_a_day_and_its_entries()
         Seed()
         Dim top As wf_top = OpenTop()
         top.FpSpread1_Sheet1.Cells(0, 1).Text = "2024"
-        top.FpSpread1_Sheet1.Cells(0, 3).Text = "2"
-        top.FpSpread1_Sheet1.Cells(0, 6).Text = "田んぼ"
-        Click(top, "b_search")
+        Choose(top.FpSpread1, 3, "2")
+        Assert.Equal(29, top.FpSpread2_Sheet1.RowCount)
+        Assert.Equal("", Grid(top.FpSpread2)(2, 2).Value)
+        Choose(top.FpSpread1, 6, "トマト")
         Dim sh As FarPoint.Win.Spread.SheetView = top.FpSpread2_Sheet1
-        Assert.Equal(29, sh.RowCount)
         For i As Integer = 0 To 28
             Assert.Equal(#2/1/2024#.AddDays(i), CDate(sh.Cells(i, 5).Value))
             Assert.Equal(1L, CLng(sh.Cells(i, 7).Value))
@@ -63,21 +54,7 @@ Public Class GridTests
         Assert.Equal("畦塗り", g(2, 28).Value)
         Assert.Equal("", g(2, 9).Value)
         Assert.Equal(CStr(#2/29/2024#) & "(木)", g(0, 28).Value)
-        top.MdiParent.Close()
-        Pump()
-    End Sub
-
-    <Fact>
-    Public Sub Combo_choices_change_the_month_list()
-        Seed()
-        Dim top As wf_top = OpenTop()
-        top.FpSpread1_Sheet1.Cells(0, 1).Text = "2024"
-        Choose(top.FpSpread1, 3, "2")
-        Assert.Equal(29, top.FpSpread2_Sheet1.RowCount)
-        Assert.Equal("", Grid(top.FpSpread2)(2, 2).Value)
-        Choose(top.FpSpread1, 6, "田んぼ")
-        Assert.Equal("田起こし", Grid(top.FpSpread2)(2, 2).Value)
-        Choose(top.FpSpread1, 6, "畑")
+        Choose(top.FpSpread1, 6, "キュウリ")
         Assert.Equal("大根", Grid(top.FpSpread2)(2, 9).Value)
         Assert.Equal("", Grid(top.FpSpread2)(2, 2).Value)
         Choose(top.FpSpread1, 3, "3")
@@ -87,58 +64,22 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub Master_name_edited_in_its_grid_reaches_the_dataset_and_the_table()
+    Public Sub Master_rows_edited_and_added_in_the_grid_reach_the_dataset_and_the_table()
         Seed()
         Dim top As wf_top = OpenTop()
         Click(top, "b_plase")
         Dim wf As wf_place = top.MdiParent.MdiChildren.OfType(Of wf_place).Single()
         Dim g As DataGridView = Grid(wf.FpSpread1)
-        Assert.Equal("畑", g(1, 1).Value)
-        g.Focus()
-        g.CurrentCell = g(1, 1)
-        Pump(100)
-        If Not g.IsCurrentCellInEditMode Then g.BeginEdit(True)
-        g.EditingControl.Text = "畑地"
-        Assert.True(g.EndEdit())
+        Assert.Equal("キュウリ", g(1, 1).Value)
+        Type(g, 1, 1, "畑地")
         Dim row As DataRow = wf.Ds_place.m_place.Select("place_cd = 2")(0)
         Assert.Equal("畑地", row("place_name"))
         Assert.Equal(DataRowState.Modified, row.RowState)
+        Click(wf, "BtnAddRow")
+        Assert.Equal(3, Grid(wf.FpSpread1).RowCount)
+        Type(g, 1, 2, "果樹園")
         Click(wf, "BtnUpd")
-        Assert.Equal("畑地", Scalar("select place_name from m_place where place_cd = 2"))
-        top.MdiParent.Close()
-        Pump()
-    End Sub
-
-    <Fact>
-    Public Sub Master_rows_added_and_removed_in_the_grid_reach_the_table()
-        Seed()
-        Dim top As wf_top = OpenTop()
-        Click(top, "b_plase")
-        Dim wf As wf_place = top.MdiParent.MdiChildren.OfType(Of wf_place).Single()
-        Using d As New Dialogs
-            Click(wf, "BtnAddRow")
-            Dim g As DataGridView = Grid(wf.FpSpread1)
-            Assert.Equal(3, g.RowCount)
-            g.CurrentCell = g(1, 2)
-            g.BeginEdit(True)
-            g.EditingControl.Text = "果樹園"
-            g.EndEdit()
-            Click(wf, "BtnUpd")
-            Assert.Equal(3L, CLng(Scalar("select place_cd from m_place where place_name = '果樹園'")))
-            wf.Close()
-            Click(top, "b_plase")
-            wf = top.MdiParent.MdiChildren.OfType(Of wf_place).Single()
-
-            ' 畑 has an entry: refused. The new row has none: removed.
-            wf.FpSpread1_Sheet1.SetActiveCell(1, 1)
-            Click(wf, "BtnDelRow")
-            Assert.Equal("このデータはすでに、日誌入力がされています。", d.Messages.Single())
-            wf.FpSpread1_Sheet1.SetActiveCell(2, 1)
-            Click(wf, "BtnDelRow")
-            Click(wf, "BtnUpd")
-            Assert.Equal(2, Grid(wf.FpSpread1).RowCount)
-            Assert.Equal(0L, CLng(Scalar("select count(*) from m_place where place_cd = 3")))
-        End Using
+        Assert.Equal("1 トマト|2 畑地|3 果樹園", Sql("select place_cd, place_name from m_place where place_cd <> 0"))
         top.MdiParent.Close()
         Pump()
     End Sub

@@ -2,21 +2,9 @@ Imports farm_diary
 
 Public Class LunarTests
 
-    ''' <summary>The text the grid shows in a cell.</summary>
-    Friend Shared Function Shown(ByVal fp As FarPoint.Win.Spread.FpSpread, ByVal r As Integer, ByVal c As Integer) As String
-        Pump(100)
-        Return CStr(DirectCast(fp.Controls(0), DataGridView).Rows(r).Cells(c).Value)
-    End Function
-
     <Fact>
     Public Sub Known_dates_through_c_kyureki()
         Dim k As New c_kyureki
-        k.ChangeToKyureki(#2/10/2024#)
-        Assert.Equal("平月 1/1 先勝", k.GetKyureki2)
-        k.ChangeToKyureki(#3/22/2023#)
-        Assert.Equal("閏月 2/1 友引", k.GetKyureki2)
-        k.ChangeToKyureki(#4/20/2023#)
-        Assert.Equal("平月 3/1 先負", k.GetKyureki2)
         k.ChangeToKyureki(#12/31/2024#)
         Assert.Equal("平月 12/1 赤口", k.GetKyureki2)
         Assert.Equal("12/07 大雪  12/21 冬至", k.GetKyureki5)
@@ -48,28 +36,25 @@ Public Class LunarTests
     Public Sub Kyureki_toggle_on_the_month_list()
         FreshDb()
         Sql("INSERT INTO t_diary (diary_dt, place_cd, title) VALUES ('2023-03-22 00:00:00', 0, @p0)", "種まき")
-        Dim mdi As New f_mdi
-        mdi.Show()
-        Pump()
-        Dim top As wf_top = mdi.MdiChildren.OfType(Of wf_top).Single()
+        Dim top As wf_top = OpenTop()
         top.FpSpread1_Sheet1.Cells(0, 1).Text = "2023"
         top.FpSpread1_Sheet1.Cells(0, 3).Text = "3"
         Click(top, "b_search")
         Assert.Equal(31, top.FpSpread2_Sheet1.RowCount)
 
         top.rb_kyureki_on.PerformClick()
-        Assert.Equal("平月 2/10 大安", Shown(top.FpSpread2, 0, 0))
-        Assert.Equal("閏月 2/1 友引", Shown(top.FpSpread2, 21, 0))
-        Assert.Equal("種まき", Shown(top.FpSpread2, 21, 2))
+        Assert.Equal("平月 2/10 大安", Grid(top.FpSpread2)(0, 0).Value)
+        Assert.Equal("閏月 2/1 友引", Grid(top.FpSpread2)(0, 21).Value)
+        Assert.Equal("種まき", Grid(top.FpSpread2)(2, 21).Value)
 
         ' A new month keeps the lunar view.
         top.FpSpread1_Sheet1.Cells(0, 3).Text = "4"
         Click(top, "b_search")
-        Assert.Equal("平月 3/1 先負", Shown(top.FpSpread2, 19, 0))
+        Assert.Equal("平月 3/1 先負", Grid(top.FpSpread2)(0, 19).Value)
 
         top.rb_kyureki_off.PerformClick()
-        Assert.Equal(CStr(#4/20/2023#) & "(木)", Shown(top.FpSpread2, 19, 0))
-        mdi.Close()
+        Assert.Equal(CStr(#4/20/2023#) & "(木)", Grid(top.FpSpread2)(0, 19).Value)
+        top.MdiParent.Close()
         Pump()
     End Sub
 End Class

@@ -11,14 +11,17 @@ Public Class MasterTests
         Return mdi.MdiChildren.OfType(Of T).Single()
     End Function
 
+    ''' <summary>Codes 1 "used" (an entry has it as its field and its weather) and 2 "old" in m_place or m_weather.</summary>
+    Private Shared Sub Seed(ByVal master As String)
+        FreshDb()
+        Sql("insert into m_" & master & " values (1, 'used', null), (2, 'old', null)")
+        Sql("insert into t_diary (diary_dt, place_cd, weather_cd) values ('2026-01-01 00:00:00', 1, 1)")
+    End Sub
+
     <Fact>
     Public Sub Place_master_refuses_a_used_code_and_writes_add_edit_delete()
-        FreshDb()
-        Sql("insert into m_place values (1, 'used', null), (2, 'old', null)")
-        Sql("insert into t_diary (diary_dt, place_cd) values ('2026-01-01 00:00:00', 1)")
-        Using d As New Dialogs, mdi As New farm_diary.f_mdi
-            mdi.Show()
-            Pump()
+        Seed("place")
+        Using d As New Dialogs, mdi As farm_diary.f_mdi = OpenMdi()
             Dim f As farm_diary.wf_place = Open(Of farm_diary.wf_place)(mdi, GetType(farm_diary.wf_top), "b_plase")
             Dim sh As FarPoint.Win.Spread.SheetView = f.FpSpread1_Sheet1
             Assert.Equal(2, sh.RowCount)
@@ -43,12 +46,8 @@ Public Class MasterTests
 
     <Fact>
     Public Sub Weather_master_refuses_used_and_code_0_rows_and_writes_add_edit_delete()
-        FreshDb()
-        Sql("insert into m_weather values (1, 'used', null), (2, 'old', null)")
-        Sql("insert into t_diary (diary_dt, place_cd, weather_cd) values ('2026-01-01 00:00:00', 0, 1)")
-        Using d As New Dialogs, mdi As New farm_diary.f_mdi
-            mdi.Show()
-            Pump()
+        Seed("weather")
+        Using d As New Dialogs, mdi As farm_diary.f_mdi = OpenMdi()
             Dim f As farm_diary.wf_weather = Open(Of farm_diary.wf_weather)(mdi, GetType(farm_diary.wf_top), "b_weather")
             Dim sh As FarPoint.Win.Spread.SheetView = f.FpSpread1_Sheet1
             sh.SetActiveCell(0, 1)
@@ -72,9 +71,7 @@ Public Class MasterTests
     Public Sub Bunrui_master_from_the_menu_takes_its_code_and_writes_add_edit_delete()
         FreshDb()
         Sql("insert into m_bunrui values ('A01', 'one', null)")
-        Using d As New Dialogs, mdi As New farm_diary.f_mdi
-            mdi.Show()
-            Pump()
+        Using d As New Dialogs, mdi As farm_diary.f_mdi = OpenMdi()
             Dim f As farm_diary.wf_bunrui = Open(Of farm_diary.wf_bunrui)(mdi, GetType(farm_diary.f_menu), "Button1")
             Dim sh As FarPoint.Win.Spread.SheetView = f.FpSpread1_Sheet1
             Click(f, "BtnAddRow")

@@ -1,12 +1,5 @@
-Imports System.Reflection
-
 ''' <summary>日誌リスト: frm_preview opened from wf_top, its pages, zoom, print and export.</summary>
 Public Class PreviewTests
-    Private Shared Function Field(ByVal o As Object, ByVal name As String) As Object
-        Dim f As FieldInfo = o.GetType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
-        Return If(f Is Nothing, Nothing, f.GetValue(o))
-    End Function
-
     ''' <summary>Writes an entry with a long article for each of the first n days of this month.</summary>
     Private Shared Sub AddDays(ByVal n As Integer)
         For i As Integer = 1 To n
@@ -18,29 +11,13 @@ Public Class PreviewTests
     ''' <summary>Starts the program with a month of entries and opens 日誌リスト from wf_top.</summary>
     Private Shared Function OpenPreview(ByVal d As Dialogs) As farm_diary.frm_preview
         FreshDb()
-        StartTests.ClearTrial()
-        StartTests.Trial(d)
         AddDays(Date.DaysInMonth(Today.Year, Today.Month))
-        Dim mdi As New farm_diary.f_mdi
-        mdi.Show()
-        Pump()
-        Click(mdi.MdiChildren.OfType(Of farm_diary.wf_top).Single(), "b_diary_lst")
+        Dim mdi As farm_diary.f_mdi = Start()
+        Click(TopOf(mdi), "b_diary_lst")
         Pump(500)
         d.Messages.Clear()
         Return mdi.MdiChildren.OfType(Of farm_diary.frm_preview).Single()
     End Function
-
-    ''' <summary>Runs act once on the first visible form that match picks (for the modal dialogs).</summary>
-    Private Shared Sub OnDialog(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
-        Dim tm As New Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso match(x))
-                                If f Is Nothing Then Return
-                                tm.Dispose()
-                                act(f)
-                            End Sub
-        tm.Start()
-    End Sub
 
     Private Shared Sub Key(ByVal pv As farm_diary.frm_preview, ByVal k As Keys)
         CallPrivate(pv, "frm_preview_KeyDown", pv, New KeyEventArgs(k))
@@ -81,21 +58,20 @@ Public Class PreviewTests
         Using d As New Dialogs
             Dim pv As farm_diary.frm_preview = OpenPreview(d)
             Dim shown As New List(Of Boolean)
-            OnDialog(Function(f) TypeOf f Is farm_diary.zoomwindow, Sub(f)
-                                                                   Dim z As farm_diary.zoomwindow = DirectCast(f, farm_diary.zoomwindow)
-                                                                   shown.Add(z.RadioButton1.Checked)
-                                                                   z.RadioButton7.PerformClick()
-                                                                   z.Button11.PerformClick()
-                                                               End Sub)
+            Dim onZoom = Sub(act As Action(Of farm_diary.zoomwindow)) OnDialog(Function(f) TypeOf f Is farm_diary.zoomwindow, Sub(f) act(DirectCast(f, farm_diary.zoomwindow)))
+            onZoom(Sub(z)
+                       shown.Add(z.RadioButton1.Checked)
+                       z.RadioButton7.PerformClick()
+                       z.Button11.PerformClick()
+                   End Sub)
             Key(pv, Keys.F4)
             Assert.Equal(0.5, pv.PrintPreviewControl1.Zoom)
-            OnDialog(Function(f) TypeOf f Is farm_diary.zoomwindow, Sub(f)
-                                                                   Dim z As farm_diary.zoomwindow = DirectCast(f, farm_diary.zoomwindow)
-                                                                   shown.Add(z.RadioButton7.Checked)
-                                                                   z.RadioButton9.PerformClick()
-                                                                   z.NumericUpDown1.Value = 60
-                                                                   z.Button11.PerformClick()
-                                                               End Sub)
+            onZoom(Sub(z)
+                       shown.Add(z.RadioButton7.Checked)
+                       z.RadioButton9.PerformClick()
+                       z.NumericUpDown1.Value = 60
+                       z.Button11.PerformClick()
+                   End Sub)
             Click(pv, "cb_zoom")
             Assert.Equal(0.6, pv.PrintPreviewControl1.Zoom, 6)
             Assert.Equal({True, True}, shown)
@@ -165,13 +141,9 @@ Public Class PreviewTests
     <Fact>
     Public Sub Empty_list_says_there_is_nothing_to_print()
         FreshDb()
-        StartTests.ClearTrial()
         Using d As New Dialogs
-            StartTests.Trial(d)
-            Dim mdi As New farm_diary.f_mdi
-            mdi.Show()
-            Pump()
-            Dim top As farm_diary.wf_top = mdi.MdiChildren.OfType(Of farm_diary.wf_top).Single()
+            Dim mdi As farm_diary.f_mdi = Start()
+            Dim top As farm_diary.wf_top = TopOf(mdi)
             top.SetPar(Today, Today, "")
             Click(top, "b_diary_lst")
             Assert.Equal("印刷の対象となるデータはありません。", d.Messages.Last())

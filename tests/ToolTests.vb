@@ -1,8 +1,6 @@
 Imports Microsoft.Win32
 
 Public Class ToolTests
-    Private Shared ReadOnly Dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
-
     Private Shared Function FarmName(Optional ByVal value As String = Nothing) As String
         Sql("update m_farm set farm_name = @p0 where @p0 is not null", value)
         Return Sql("select farm_name from m_farm")
@@ -14,7 +12,7 @@ Public Class ToolTests
         Dim mdk As String = IO.Path.Combine(Dir, "diary.mdk")
         If IO.File.Exists(mdk) Then IO.File.Delete(mdk)
         Using d As New Dialogs
-            Dim mdi As farm_diary.f_mdi = FarmTests.Start(d)
+            Dim mdi As farm_diary.f_mdi = Start()
             Try
                 FarmName("backed up")
                 d.Files.Enqueue(mdk)
@@ -37,13 +35,13 @@ Public Class ToolTests
                 Assert.Equal("バックアップの読込が完了しました。", d.Messages.Last())
                 Assert.Equal("backed up", FarmName())
             Finally
-                FarmTests.CloseAll()
+                CloseAll()
             End Try
         End Using
     End Sub
 
     Private Shared Sub Record(ByVal day1 As Date, ByVal day2 As Date)
-        StartTests.ClearTrial()
+        ClearTrial()
         Registry.CurrentUser.CreateSubKey("Software\taiken\nissi").SetValue("taiken", farm_diary.mdango.EncryptString(day1.ToString, "ENCRYPTION_KEY_1"))
         Registry.CurrentUser.CreateSubKey("Software\synemex\nissi").SetValue("taiken", farm_diary.mdango.EncryptString(day2.ToString, "ENCRYPTION_KEY_2"))
     End Sub
@@ -53,8 +51,8 @@ Public Class ToolTests
         FreshDb()
         Using d As New Dialogs
             Try
-                StartTests.ClearTrial()
-                Assert.True(StartTests.Trial(d))
+                ClearTrial()
+                Assert.True(Trial())
                 Assert.Equal("あと、30日間使用できます。", d.Messages.Last())
                 Dim v1 As Object = Registry.CurrentUser.OpenSubKey("Software\taiken\nissi").GetValue("taiken")
                 Dim v2 As Object = Registry.CurrentUser.OpenSubKey("Software\synemex\nissi").GetValue("taiken")
@@ -62,7 +60,7 @@ Public Class ToolTests
                 Assert.Equal(Date.Today, Date.Parse(farm_diary.mdango.DecryptString(v2, "ENCRYPTION_KEY_2")))
 
                 Record(Date.Today.AddDays(-10), Date.Today.AddDays(-10))
-                Assert.True(StartTests.Trial(d))
+                Assert.True(Trial())
                 Assert.Equal("あと、20日間使用できます。", d.Messages.Last())
 
                 For Each days As Date() In {New Date() {Date.Today.AddDays(-31), Date.Today.AddDays(-31)},
@@ -70,11 +68,11 @@ Public Class ToolTests
                                             New Date() {Date.Today, Date.Today.AddDays(-1)}}
                     Record(days(0), days(1))
                     Dim n As Integer = d.Messages.Count
-                    Assert.False(StartTests.Trial(d))
+                    Assert.False(Trial())
                     Assert.Equal("体験版の使用期限が切れています。", d.Messages.Skip(n).Single())
                 Next
             Finally
-                StartTests.ClearTrial()
+                ClearTrial()
             End Try
         End Using
     End Sub
@@ -83,27 +81,22 @@ Public Class ToolTests
     Public Sub Help_menu_manual_runs_and_version_dialog_shows_name_and_version()
         FreshDb()
         Using d As New Dialogs
-            Dim mdi As farm_diary.f_mdi = FarmTests.Start(d)
+            Dim mdi As farm_diary.f_mdi = Start()
             Try
                 Assert.Empty(Application.OpenForms.OfType(Of farm_diary.SplashScreen))
                 mdi.MenuItem3.PerformClick()
                 Dim shown As String = Nothing
-                Using t As New Timer With {.Interval = 50}
-                    AddHandler t.Tick, Sub()
-                                           Dim v As farm_diary.versioninfo = Application.OpenForms.OfType(Of farm_diary.versioninfo).FirstOrDefault()
-                                           If v Is Nothing OrElse Not v.Visible Then Return
-                                           t.Stop()
-                                           shown = v.lbl_name.Text & "|" & v.lbl_version.Text
-                                           v.btn_ok.PerformClick()
-                                       End Sub
-                    t.Start()
-                    mdi.MenuItem5.PerformClick()
-                End Using
+                OnDialog(Function(f) TypeOf f Is farm_diary.versioninfo, Sub(f)
+                                                                            Dim v As farm_diary.versioninfo = DirectCast(f, farm_diary.versioninfo)
+                                                                            shown = v.lbl_name.Text & "|" & v.lbl_version.Text
+                                                                            v.btn_ok.PerformClick()
+                                                                        End Sub)
+                mdi.MenuItem5.PerformClick()
                 Dim asm As Reflection.AssemblyName = GetType(farm_diary.f_mdi).Assembly.GetName()
                 Assert.Equal(asm.Name & "|Version " & asm.Version.ToString, shown)
                 Assert.Empty(Application.OpenForms.OfType(Of farm_diary.versioninfo))
             Finally
-                FarmTests.CloseAll()
+                CloseAll()
             End Try
         End Using
     End Sub

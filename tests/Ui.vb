@@ -4,6 +4,9 @@ Imports System.Reflection
 
 ''' <summary>Helpers for driving the program's forms under Mono and Xvfb.</summary>
 Public Module Ui
+    ''' <summary>The program's folder, where diary.mdb is.</summary>
+    Public ReadOnly Dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
+
     ''' <summary>Lets the forms handle their pending messages for a while.</summary>
     Public Sub Pump(Optional ByVal ms As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(ms)
@@ -43,8 +46,7 @@ Public Module Ui
     ''' the database keeps them); a select gives its rows as "a b|c d".
     ''' </summary>
     Public Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As String
-        Dim db As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location), "diary.mdb")
-        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & db), cmd As New Mono.Data.Sqlite.SqliteCommand(text, cn)
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(Dir, "diary.mdb")), cmd As New Mono.Data.Sqlite.SqliteCommand(text, cn)
             cn.Open()
             For i As Integer = 0 To args.Length - 1
                 Dim v As Object = args(i)
@@ -63,16 +65,92 @@ Public Module Ui
 
     ''' <summary>Makes diary.mdb beside the program new and empty from its schema.</summary>
     Public Sub FreshDb()
-        Dim dir As String = IO.Path.GetDirectoryName(GetType(farm_diary.f_mdi).Assembly.Location)
-        Dim db As String = IO.Path.Combine(dir, "diary.mdb")
+        Dim db As String = IO.Path.Combine(Dir, "diary.mdb")
         If IO.File.Exists(db) Then IO.File.Delete(db)
         Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & db)
             cn.Open()
             Using cmd As Mono.Data.Sqlite.SqliteCommand = cn.CreateCommand()
-                cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(dir, "diary.sql"))
+                cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(Dir, "diary.sql"))
                 cmd.ExecuteNonQuery()
             End Using
         End Using
+    End Sub
+
+    Public Sub ClearTrial()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\taiken", False)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\synemex", False)
+    End Sub
+
+    ''' <summary>Runs the program's trial check; True when it lets the program start.</summary>
+    Public Function Trial() As Boolean
+        Return CBool(CallPrivate(GetType(farm_diary.f_mdi).Assembly.GetType("farm_diary.global"), "taiken"))
+    End Function
+
+    ''' <summary>Shows a new main window, which opens the month list.</summary>
+    Public Function OpenMdi() As farm_diary.f_mdi
+        Dim mdi As New farm_diary.f_mdi
+        mdi.Show()
+        Pump()
+        Return mdi
+    End Function
+
+    ''' <summary>Starts the program as Sub Main does, behind a first-day trial check.</summary>
+    Public Function Start() As farm_diary.f_mdi
+        ClearTrial()
+        Assert.True(Trial())
+        Return OpenMdi()
+    End Function
+
+    Public Function TopOf(ByVal mdi As farm_diary.f_mdi) As farm_diary.wf_top
+        Return mdi.MdiChildren.OfType(Of farm_diary.wf_top).Single()
+    End Function
+
+    Public Function OpenTop() As farm_diary.wf_top
+        Return TopOf(OpenMdi())
+    End Function
+
+    ''' <summary>Opens the main window and clicks a button of its month list; returns the ondoglaph it opens.</summary>
+    Public Function OpenGraph(ByVal button As String) As farm_diary.ondoglaph
+        Dim top As farm_diary.wf_top = OpenTop()
+        Click(top, button)
+        Pump()
+        Return top.MdiParent.MdiChildren.OfType(Of farm_diary.ondoglaph).Single()
+    End Function
+
+    Public Sub CloseAll()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Close()
+        Next
+        Pump()
+    End Sub
+
+    ''' <summary>The DataGridView the grid stand-in shows, once it has caught up.</summary>
+    Public Function Grid(ByVal fp As FarPoint.Win.Spread.FpSpread) As DataGridView
+        Pump(100)
+        Return DirectCast(fp.Controls(0), DataGridView)
+    End Function
+
+    ''' <summary>A private field of o or of its base types.</summary>
+    Public Function Field(ByVal o As Object, ByVal name As String) As Object
+        Dim t As Type = o.GetType
+        Do
+            Dim f As FieldInfo = t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+            If f IsNot Nothing Then Return f.GetValue(o)
+            t = t.BaseType
+        Loop While t IsNot Nothing
+        Return Nothing
+    End Function
+
+    ''' <summary>Runs act once on the first visible form that match picks (for the modal dialogs).</summary>
+    Public Sub OnDialog(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        Dim tm As New Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso match(x))
+                                If f Is Nothing Then Return
+                                tm.Dispose()
+                                act(f)
+                            End Sub
+        tm.Start()
     End Sub
 End Module
 
@@ -93,16 +171,6 @@ Public Class Dialogs
     Public Sub New()
         tm.Start()
     End Sub
-
-    Private Shared Function Field(ByVal o As Object, ByVal name As String) As Object
-        Dim t As Type = o.GetType
-        Do
-            Dim f As FieldInfo = t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
-            If f IsNot Nothing Then Return f.GetValue(o)
-            t = t.BaseType
-        Loop While t IsNot Nothing
-        Return Nothing
-    End Function
 
     Private Sub tm_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tm.Tick
         ' A dialog being answered is left alone until it has closed.

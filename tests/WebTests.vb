@@ -4,34 +4,31 @@ Public Class WebTests
     Private Const Login As String = "https://catpubapp.seica.info/reg_top.aspx?ReturnUrl=%2fDefault.aspx"
 
     Private Shared Sub Farm()
+        FreshDb()
         Sql("update m_farm set url_title1 = '農協', url1 = 'http://ja.example/', url_title2 = '天気', url2 = 'http://tenki.example/', " &
             "url_title3 = '市場', url3 = 'http://ichiba.example/', seica_id = @p0, seica_pass = @p1 where farm_cd = '001'", "farm@example.jp", "pw123")
     End Sub
 
     <Fact>
     Public Sub Seica_login_posts_the_farms_id_and_password()
-        FreshDb()
         Farm()
-        Dim mdi As New farm_diary.f_mdi
         Try
-            Dim g As farm_diary.ondoglaph = OpenGraph(mdi, "Button1")
+            Dim g As farm_diary.ondoglaph = OpenGraph("Button1")
             Assert.Equal(2, g.TabControl1.SelectedIndex)
             Assert.Equal(Login, g.AxWebBrowser1.LocationURL)
             Assert.Contains("&Email=farm@example.jp&Pass=pw123&", g.AxWebBrowser1.PostText)
             Assert.Equal(Login, g.StatusBarPanel1.Text)
             Assert.Equal(100, g.ProgressBar1.Value)
         Finally
-            mdi.Close()
+            CloseAll()
         End Try
     End Sub
 
     <Fact>
     Public Sub Web_moves_to_the_chosen_url_and_goes_back_and_forward()
-        FreshDb()
         Farm()
-        Dim mdi As New farm_diary.f_mdi
         Try
-            Dim g As farm_diary.ondoglaph = OpenGraph(mdi, "b_web")
+            Dim g As farm_diary.ondoglaph = OpenGraph("b_web")
             Assert.Equal(2, g.TabControl1.SelectedIndex)
             Assert.Equal(6, g.cmb_url.Items.Count)
             Assert.Equal("www.synemex.com/nissi/link.htm", g.AxWebBrowser1.LocationURL)
@@ -49,7 +46,7 @@ Public Class WebTests
             Assert.Equal("http://tenki.example/", g.AxWebBrowser1.LocationURL)
             Assert.Equal("http://tenki.example/", g.StatusBarPanel1.Text)
         Finally
-            mdi.Close()
+            CloseAll()
         End Try
     End Sub
 
@@ -81,10 +78,9 @@ Public Class WebTests
         serve.Start()
         Dim proxy As IWebProxy = WebRequest.DefaultWebProxy
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & port & "/")
-        Dim mdi As New farm_diary.f_mdi
         Try
             Using d As New Dialogs
-                Dim g As farm_diary.ondoglaph = OpenGraph(mdi, "b_web")
+                Dim g As farm_diary.ondoglaph = OpenGraph("b_web")
                 g.TabControl1.SelectedIndex = 3
                 Pump(50)
                 Click(g, "Button2")
@@ -108,7 +104,7 @@ Public Class WebTests
                 Assert.Single(d.Messages)
             End Using
         Finally
-            mdi.Close()
+            CloseAll()
             server.Stop()
             WebRequest.DefaultWebProxy = proxy
         End Try
