@@ -207,7 +207,7 @@ Public Class wf_top
         Me.FpSpread2_Sheet1.DataSource = ds
         Dim dat1, dat2 As Date
         Dim i As Integer = 0
-        Dim kuni As Long
+        Dim kuni As Integer
         Dim kuni_s As String
         If flg = 1 Then
             ' The year cell holds an index into cmb_year, not the year itself, because the combo's

@@ -53,6 +53,7 @@ Public Class GridTests
         Assert.Equal({"晴れ", "田起こし", "田起こし", "去年"}, {g(1, 2).Value, g(2, 2).Value, g(3, 2).Value, g(4, 2).Value})
         Assert.Equal("畦塗り", g(2, 28).Value)
         Assert.Equal("", g(2, 9).Value)
+        Assert.Equal("トマト", sh.Cells(9, 6).Value)
         Assert.Equal(CStr(#2/29/2024#) & "(木)", g(0, 28).Value)
         Choose(top.FpSpread1, 6, "キュウリ")
         Assert.Equal("大根", Grid(top.FpSpread2)(2, 9).Value)
