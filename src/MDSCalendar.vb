@@ -24,6 +24,10 @@ Public Class MDSCalendar
 
     Private col_Buttons As New ArrayList   ' Holds all the buttons
 
+    ' The buttons' two fonts, made once and shared by every redraw.
+    Private fontRegular As New System.Drawing.Font("Arial", 14, FontStyle.Regular, GraphicsUnit.Pixel, CType(0, Byte))
+    Private fontBold As New System.Drawing.Font("Arial", 14, FontStyle.Bold, GraphicsUnit.Pixel, CType(0, Byte))
+
 #Region "Shared wav"
     ''' <summary>
     ''' Setting this shows the month that holds the date and raises DateClicked as if the day had
@@ -229,8 +233,8 @@ Public Class MDSCalendar
 
     Private Sub nudYear_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudYear.ValueChanged
         ' iMonth is 0 until the first ShowMonth. This skips the ValueChanged that
-        ' InitializeComponent raises while setting the year.
-        If iMonth > 0 Then
+        ' InitializeComponent raises while setting the year, and the one ShowMonth raises itself.
+        If iMonth > 0 AndAlso nudYear.Value <> iYear Then
             dtSelectedDate = CType("1/1/1900", DateTime)
             ShowMonth(iMonth, System.Convert.ToInt32(nudYear.Value))
         End If
@@ -292,9 +296,7 @@ Public Class MDSCalendar
         ' Select day label
         DeselectButtons()
 
-        ' Relies on the current culture reading the string as month/day/year, e.g. "3/1/2004" for
-        ' 1 March 2004.
-        dt_FirstOfMonth = CDate(CInt(iMonth) & "/1/" & iYear)
+        dt_FirstOfMonth = New Date(iYear, CInt(iMonth), 1)
 
         ' Set refresh buttons' state
         If iMonth = eMonth.January Then
@@ -310,9 +312,8 @@ Public Class MDSCalendar
         End If
 
         lblMonth.Text = CInt(iMonth) & "　月"
-        ' When the year differs, this raises nudYear_ValueChanged. Since iMonth is already set,
-        ' that handler resets dtSelectedDate to 1/1/1900 and calls ShowMonth again for the same
-        ' month and year.
+        ' When the year differs, this raises nudYear_ValueChanged, which leaves it alone because
+        ' iYear already holds the new year.
         nudYear.Value = gi_Year
 
 
@@ -334,11 +335,11 @@ Public Class MDSCalendar
             If (iDayCount < 0) Or (iDayCount > (DateTime.DaysInMonth(dt_FirstOfMonth.Year, dt_FirstOfMonth.Month) - 1)) Then
 
                 btn.Enabled = False
-                btn.Font = New System.Drawing.Font("Arial", 14, FontStyle.Regular, GraphicsUnit.Pixel, CType(0, Byte))
+                btn.Font = fontRegular
             Else
 
                 btn.Enabled = True
-                btn.Font = New System.Drawing.Font("Arial", 14, FontStyle.Bold, GraphicsUnit.Pixel, CType(0, Byte))
+                btn.Font = fontBold
 
                 ' Contains compares whole Date values, so a date with a time of day never matches
                 ' these midnight dates.

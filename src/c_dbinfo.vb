@@ -7,6 +7,7 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class c_dbinfo
     Private conn As OleDbConnection
+    Private tr As Common.DbTransaction
 
     Public Function f_dbinfo() As String
         Dim dbfile As String = IO.Path.Combine(IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location), "diary.mdb")
@@ -21,9 +22,29 @@ Public Class c_dbinfo
     Public Function GetDataSet(ByVal sql As String, ByVal table As String) As DataSet
         Dim ds As New DataSet
         Dim da As New OleDbDataAdapter(sql, conn)
+        da.SelectCommand.Transaction = tr
         da.Fill(ds, table)
         Return ds
     End Function
+
+    ''' <summary>
+    ''' Opens the connection and starts a transaction that the GetDataSet calls join until
+    ''' EndTransaction.
+    ''' </summary>
+    Public Sub BeginTransaction()
+        conn.Open()
+        tr = conn.BeginTransaction()
+    End Sub
+
+    ''' <summary>
+    ''' Commits the transaction when commit is True and closes the connection; closing rolls back
+    ''' what is not committed.
+    ''' </summary>
+    Public Sub EndTransaction(ByVal commit As Boolean)
+        If commit Then tr.Commit()
+        tr = Nothing
+        conn.Close()
+    End Sub
 
     ''' <summary>
     ''' Nothing where there is no row or the value is null.

@@ -89,16 +89,24 @@ Public Class f_mdi
                     End If
                 Else
                     If MessageBox.Show("ファイルが上書きされますがよろしいですか？", "", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-                        System.IO.File.Copy(backupStr, System.IO.Path.ChangeExtension(backupStr, ".mdb"), True)
-                        MessageBox.Show("バックアップの読込が完了しました。")
+                        Try
+                            System.IO.File.Copy(backupStr, System.IO.Path.ChangeExtension(backupStr, ".mdb"), True)
+                            MessageBox.Show("バックアップの読込が完了しました。")
+                        Catch ex As Exception
+                            MessageBox.Show("読み込みに失敗しました。")
+                        End Try
                     Else
                         MessageBox.Show("バックアップの読み込みをキャンセルしました。")
                         Return
                     End If
                 End If
             Else
-                System.IO.File.Copy(backupStr, System.IO.Path.ChangeExtension(backupStr, ".mdb"), True)
-                MessageBox.Show("バックアップの読込が完了しました。")
+                Try
+                    System.IO.File.Copy(backupStr, System.IO.Path.ChangeExtension(backupStr, ".mdb"), True)
+                    MessageBox.Show("バックアップの読込が完了しました。")
+                Catch ex As Exception
+                    MessageBox.Show("読み込みに失敗しました。")
+                End Try
             End If
         End If
     End Sub

@@ -32,7 +32,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = False
+            pd.DefaultPageSettings.Landscape = True
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -80,8 +80,8 @@ Public Class frm_preview
         'ダイアログを表示する
         If sfd.ShowDialog() = DialogResult.OK Then
             Dim 拡張子 As String = System.IO.Path.GetExtension(sfd.FileName)
-            ' Matching is exact and case-sensitive. Any other extension saves nothing.
-            Select Case 拡張子
+            ' Matching ignores case. Any other extension saves nothing.
+            Select Case LCase(拡張子)
                 Case Is = ".csv"
                     ' No headers are written, rows end with vbCr, and cells are separated by
                     ' commas.
@@ -112,7 +112,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = False
+            pd.DefaultPageSettings.Landscape = True
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -138,7 +138,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = False
+            pd.DefaultPageSettings.Landscape = True
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -161,7 +161,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = False
+            pd.DefaultPageSettings.Landscape = True
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -182,7 +182,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = False
+            pd.DefaultPageSettings.Landscape = True
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -235,7 +235,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = False
+            pd.DefaultPageSettings.Landscape = True
         Else
             pd.DefaultPageSettings.Landscape = False
         End If

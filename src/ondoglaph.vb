@@ -161,7 +161,7 @@ Public Class ondoglaph
     Private Sub CreateGlaph(ByVal ds As System.Data.DataSet)
         Dim row As DataRow
         Dim i As Integer
-        Dim cnt As Integer = ds.Tables.Count - 1
+        Dim cnt As Integer = ds.Tables(0).Rows.Count
         With Me.Chart1
             ' Clearing first keeps points from a previous field or range off the chart.
             Call InitGlaph()
@@ -275,9 +275,10 @@ Public Class ondoglaph
 
     End Sub
     Private Sub axWebBrowser1_ProgressChange(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent) Handles AxWebBrowser1.ProgressChange
-        ' Maximum is set before Value so the value is checked against the new range.
+        ' Maximum is set before Value so the value is checked against the new range. The browser
+        ' reports -1 when a page is done, and the value is kept inside the range.
         Me.ProgressBar1.Maximum = e.progressMax
-        Me.ProgressBar1.Value = e.progress
+        Me.ProgressBar1.Value = Math.Min(Math.Max(e.progress, 0), e.progressMax)
     End Sub
     Private Sub axWebBrowser1_StatusTextChange(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_StatusTextChangeEvent) Handles AxWebBrowser1.StatusTextChange
         StatusBarPanel1.Text = e.text
@@ -310,11 +311,11 @@ Public Class ondoglaph
                     password = CStr(row("seica_pass"))
                 Next
             End If
-            opt_header = "Content-Type: application/x-www-form-urlencoded" & vbLf & vbCr
+            opt_header = "Content-Type: application/x-www-form-urlencoded" & vbCrLf
             strPostData = "__VIEWSTATE=dDwxNTMyOTQwODMwOztsPGJ0bkxvZ2luO2J0bkNvbmZpcm1QYXNzOz4%2B45MCHa8vLXUkPeBPUp8Cdo3yEUg%3D&Email=" & _
-            userName & "&Pass=" & password & "&ConfirmEmail=&btnLogin.x=57&btnLogin.y=20"
-            ' Navigate takes post data as a byte array. ASCII encoding turns any non-ASCII
-            ' character into '?'.
+            Uri.EscapeDataString(userName) & "&Pass=" & Uri.EscapeDataString(password) & "&ConfirmEmail=&btnLogin.x=57&btnLogin.y=20"
+            ' Navigate takes post data as a byte array. The id and password are URL-encoded, so
+            ' the text is all ASCII.
             char_data = System.Text.Encoding.ASCII.GetBytes(strPostData)
             AxWebBrowser1.Navigate(url, "", "", char_data, opt_header)
 
@@ -379,9 +380,9 @@ Public Class ondoglaph
         If save.ShowDialog = DialogResult.OK Then
             fileExt = System.IO.Path.GetExtension(save.FileName)
 
-            ' The match is case-sensitive. An extension like ".CSV" matches neither case and
-            ' nothing is saved.
-            Select Case fileExt
+            ' The match ignores case, so ".CSV" saves as ".csv" does. Any other extension saves
+            ' nothing.
+            Select Case LCase(fileExt)
 
                 Case ".csv"
                     ' No headers are written, rows end with a carriage return, and cells are

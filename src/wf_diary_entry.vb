@@ -7,6 +7,10 @@ Public Class wf_diary_entry
 
 
     Dim db As New c_dbinfo
+    ''' <summary>
+    ''' The day the entry panel shows. A change of date saves the panel under this day first.
+    ''' </summary>
+    Dim hiduke0 As DateTime
 
     Private Sub wf_diary_entry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -189,6 +193,7 @@ Public Class wf_diary_entry
             ' panel.
             i += 1
         Next
+        hiduke0 = Me.dtp_hiduke0.Value
 
         ' kbn 2 locks the date and place of the entry panel. Every call in this form passes 1.
         If kbn = 2 Then
@@ -235,51 +240,60 @@ Public Class wf_diary_entry
     End Sub
 
     Private Sub b_upd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_upd.Click
-        wf_update()
-        MsgBox("更新しました。", MsgBoxStyle.OkOnly, "")
+        If wf_update() Then MsgBox("更新しました。", MsgBoxStyle.OkOnly, "")
     End Sub
 
 
-    Private Sub wf_update()
+    ''' <summary>
+    ''' Saves the entry panel under the day it shows. False when nothing was saved.
+    ''' </summary>
+    Private Function wf_update() As Boolean
 
         ' A place value of 0 leaves without saving and without showing a message.
         If Me.cb_place0.SelectedValue = 0 Then
-            Exit Sub
+            Exit Function
         End If
 
         If Me.cb_place0.SelectedValue = Nothing Then
             MsgBox("作物・区分を選択してください。", MsgBoxStyle.Exclamation, "")
-            Exit Sub
+            Exit Function
         End If
-
-        ' Saving deletes the row for this date and place and then inserts a new one. This keeps at
-        ' most one row per date and place.
-        Delete(Me.dtp_hiduke0.Value, Me.cb_place0.SelectedValue)
 
         Dim sql As String
 
-        ' Single quotes in the title and notes are doubled so they stay inside the SQL literals.
-        ' Blank numbers become null, and the check boxes are written as True or False.
-        sql = "insert into t_diary ( diary_dt, place_cd, weather_cd,  title, kiji, kion_max, kion_min, sitsudo, sagyo_flg, bojo_flg )  " _
-            & "values ( CDate(""" & DateValue(Me.dtp_hiduke0.Value) & """), " _
-            & Me.cb_place0.SelectedValue _
-            & ", " & Me.cb_weather0.SelectedValue _
-            & ", '" & Me.tb_title0.Text.Replace("'", "''") _
-            & "', '" & Me.rtb_kiji0.Text.Replace("'", "''") _
-            & "', " & blanktonull(Me.tb_maxon0.Text) _
-            & ", " & blanktonull(Me.tb_minon0.Text) _
-            & ", " & blanktonull(Me.tb_shitudo0.Text) _
-            & ", " & Me.cb_sagyo0.Checked _
-            & ", " & Me.cb_bojo0.Checked _
-            & " ) "
-
         Try
-            Dim ds As System.Data.DataSet
-            ds = db.GetDataSet(sql, "t_diary")
+            ' Single quotes in the title and notes are doubled so they stay inside the SQL literals.
+            ' Blank numbers become null, and the check boxes are written as True or False.
+            sql = "insert into t_diary ( diary_dt, place_cd, weather_cd,  title, kiji, kion_max, kion_min, sitsudo, sagyo_flg, bojo_flg )  " _
+                & "values ( CDate(""" & DateValue(hiduke0) & """), " _
+                & Me.cb_place0.SelectedValue _
+                & ", " & Me.cb_weather0.SelectedValue _
+                & ", '" & Me.tb_title0.Text.Replace("'", "''") _
+                & "', '" & Me.rtb_kiji0.Text.Replace("'", "''") _
+                & "', " & blanktonull(Me.tb_maxon0.Text) _
+                & ", " & blanktonull(Me.tb_minon0.Text) _
+                & ", " & blanktonull(Me.tb_shitudo0.Text) _
+                & ", " & Me.cb_sagyo0.Checked _
+                & ", " & Me.cb_bojo0.Checked _
+                & " ) "
+
+            ' Saving deletes the row for this date and place and then inserts a new one, in one
+            ' transaction, so a failed insert keeps the old row. This keeps at most one row per
+            ' date and place. A blank panel is not inserted: the day is left without a row.
+            db.BeginTransaction()
+            Delete(hiduke0, Me.cb_place0.SelectedValue)
+            If Me.tb_title0.Text <> "" Or Me.rtb_kiji0.Text <> "" Or Me.tb_maxon0.Text <> "" Or Me.tb_minon0.Text <> "" _
+                Or Me.tb_shitudo0.Text <> "" Or Me.cb_weather0.SelectedValue <> 0 Or Me.cb_sagyo0.Checked Or Me.cb_bojo0.Checked Then
+                Dim ds As System.Data.DataSet
+                ds = db.GetDataSet(sql, "t_diary")
+            End If
+            db.EndTransaction(True)
+            Return True
         Catch ex As Exception
+            db.EndTransaction(False)
             MsgBox(ex.Message, MsgBoxStyle.OkOnly)
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' An empty string becomes the SQL word null. Any other text goes through Convert.ToDecimal, so
@@ -306,15 +320,15 @@ Public Class wf_diary_entry
 
     Private Sub tb_maxon0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tb_maxon0.KeyPress
         ' Digits, backspace, minus and dot are allowed. A dot or minus is kept only if the current
-        ' text with that character appended parses with CLng. For example, "12" followed by "."
-        ' gives "12." and is accepted, but "12.5" followed by "." is rejected. The check always
-        ' appends at the end, wherever the caret is.
+        ' text with that character and a 0 appended parses with CLng. For example, a lone "-"
+        ' gives "-0" and "12" followed by "." gives "12.0", both accepted, but "12.5" followed by
+        ' "." is rejected. The check always appends at the end, wherever the caret is.
         If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack And e.KeyChar <> "-"c And e.KeyChar <> "."c Then
             e.Handled = True
         ElseIf e.KeyChar = "."c Or e.KeyChar = "-"c Then
             Try
                 Dim i As Long
-                i = CLng(Me.tb_maxon0.Text & e.KeyChar)
+                i = CLng(Me.tb_maxon0.Text & e.KeyChar & "0")
             Catch ex As Exception
                 e.Handled = True
             End Try
@@ -327,7 +341,7 @@ Public Class wf_diary_entry
         ElseIf e.KeyChar = "."c Or e.KeyChar = "-"c Then
             Try
                 Dim i As Long
-                i = CLng(Me.tb_minon0.Text & e.KeyChar)
+                i = CLng(Me.tb_minon0.Text & e.KeyChar & "0")
             Catch ex As Exception
                 e.Handled = True
             End Try
@@ -340,7 +354,7 @@ Public Class wf_diary_entry
         ElseIf e.KeyChar = "."c Or e.KeyChar = "-"c Then
             Try
                 Dim i As Long
-                i = CLng(Me.tb_shitudo0.Text & e.KeyChar)
+                i = CLng(Me.tb_shitudo0.Text & e.KeyChar & "0")
             Catch ex As Exception
                 e.Handled = True
             End Try
@@ -402,6 +416,8 @@ Public Class wf_diary_entry
     End Sub
 
     Private Sub dtp_hiduke0_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtp_hiduke0.ValueChanged
+        ' The panel is saved under the day it shows before Query overwrites it.
+        wf_update()
         Query(Me.dtp_hiduke0.Value, Me.cb_place0.SelectedValue, 1)
     End Sub
 

@@ -132,8 +132,7 @@ Public Class wf_farm
     End Function
 
     Private Sub b_update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_update.Click
-        Call wf_update()
-        MsgBox("更新しました。", , "")
+        If wf_update() Then MsgBox("更新しました。", , "")
     End Sub
 
     '*******************************************************************************
@@ -148,15 +147,12 @@ Public Class wf_farm
     '*******************************************************************************
     '機能：ＳＱＬを発行
     '引数：なし
-    '戻値：なし
+    '戻値：保存できたとき True
     '備考：なし
     '*******************************************************************************
-    Sub wf_update()
+    Function wf_update() As Boolean
 
         Dim sql As String
-        ' Saving replaces the row. The farm_cd "001" row is deleted and then inserted again, so
-        ' the insert below must write every column.
-        Call delete()
 
         ' The column list and the value list must stay in the same order. toroku_no comes before
         ' seica_pass in both.
@@ -165,12 +161,20 @@ Public Class wf_farm
               " values (  ""001"",  """ & sqlquote(farm_name.Text) & """,  """ & sqlquote(daihyo_name.Text) & """,  """ & sqlquote(add1.Text) & """,  """ & sqlquote(tel.Text) & """,  """ & sqlquote(fax.Text) & """,  """ & sqlquote(title1.Text) & """,  """ & sqlquote(title2.Text) & """,  """ & sqlquote(title3.Text) & """,  """ & sqlquote(url1.Text) & """,  """ & sqlquote(url2.Text) & """,  """ & sqlquote(url3.Text) & """,  """ & sqlquote(seica_id.Text) & """, """ & sqlquote(toroku_no.Text) & """,  """ & sqlquote(seica_pass.Text) & """ ) "
 
         Try
+            ' Saving replaces the row. The farm_cd "001" row is deleted and then inserted again,
+            ' in one transaction so that a failed insert keeps the old row, and the insert must
+            ' write every column.
+            db.BeginTransaction()
+            Call delete()
             db.GetDataSet(sql, "m_farm")
+            db.EndTransaction(True)
+            Return True
         Catch ex As Exception
+            db.EndTransaction(False)
             MsgBox(ex.Message)
         End Try
 
-    End Sub
+    End Function
 
 
     '*******************************************************************************
@@ -184,8 +188,6 @@ Public Class wf_farm
         Dim sql As String
 
         sql = " delete from m_farm where m_farm.farm_cd = ""001"" "
-        ' This runs outside the Try in wf_update, so a failure here reaches the caller of
-        ' wf_update.
         db.GetDataSet(sql, "m_farm")
 
     End Sub

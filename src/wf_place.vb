@@ -105,7 +105,7 @@ Public Class wf_place
 
             '追加した行を選択状態にする
             Dim Row As Integer
-            Row = FpSpread1_Sheet1.Rows.Count
+            Row = FpSpread1_Sheet1.Rows.Count - 1
             FpSpread1_Sheet1.SetActiveCell(Row, 0)
 
         Catch Exc As Exception
@@ -140,6 +140,12 @@ Public Class wf_place
         Dim place_cd_wk As Integer
 
         lngIdx = FpSpread1_Sheet1.ActiveRowIndex
+        If lngIdx < 0 Then
+            Exit Sub
+        End If
+        If FpSpread1_Sheet1.RowCount <= 0 Then
+            Exit Sub
+        End If
         ' Code 0 is refused. The load query skips code 0, so no loaded row has it, and
         ' SetDelFlg(False) runs before the message.
         If FpSpread1_Sheet1.Cells(lngIdx, 0).Value = 0 Then
@@ -168,13 +174,6 @@ Public Class wf_place
             Exit Sub
         End If
 
-
-        If lngIdx < 0 Then
-            Exit Sub
-        End If
-        If FpSpread1_Sheet1.RowCount <= 0 Then
-            Exit Sub
-        End If
 
         ' m_placeの行削除
         ' 訂正:見か削行で対応する.

@@ -62,11 +62,11 @@ Public Class wf_qrcode
             Dim i As Integer = rtf.IndexOf("\'" & Hex(AscW(c)), StringComparison.Ordinal)
             If i >= 0 Then rtf = rtf.Remove(i, 2 + Hex(AscW(c)).Length).Insert(i, "\u" & CShort(AscW(c) - If(AscW(c) > 32767, 65536, 0)) & "?")
         Next
-        System.IO.File.WriteAllText(file_y, rtf, System.Text.Encoding.ASCII)
         '-------------------------------------------
         ' 上書きの訊ねは不用と判断
         '-------------------------------------------
         Try
+            System.IO.File.WriteAllText(file_y, rtf, System.Text.Encoding.ASCII)
             MsgBox("保存しました。")
         Catch ex As Exception
             MsgBox("保存に失敗しました。", MsgBoxStyle.Critical)

@@ -67,7 +67,7 @@ Public Class wf_weather
 
         Try
             Ds_weather.m_weather.Rows.Add(dr)
-            Dim i As Integer = FpSpread1_Sheet1.Rows.Count
+            Dim i As Integer = FpSpread1_Sheet1.Rows.Count - 1
             FpSpread1_Sheet1.SetActiveCell(i, 0)
         Catch exp As Exception
             ' Any exception from Rows.Add is reported with this one-new-row message.

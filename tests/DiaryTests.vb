@@ -77,6 +77,12 @@ Public Class DiaryTests
         Click(f, "cb_nextjitu")
         Assert.Equal("Day 10", f.tb_title0.Text)
         Assert.Equal({"Day 9", "Day 10"}, Titles())
+        ' A date picked in the picker saves the panel under the day it showed; blank days get no row.
+        f.tb_title0.Text = "Day 10 edited"
+        f.dtp_hiduke0.Value = #3/12/2026#
+        Assert.Equal("", f.tb_title0.Text)
+        f.dtp_hiduke0.Value = #3/14/2026#
+        Assert.Equal({"Day 9", "Day 10 edited"}, Titles())
         f.MdiParent.Close()
     End Sub
 
@@ -99,6 +105,50 @@ Public Class DiaryTests
             Assert.Equal({"削除しますがよろしいですか？", "削除しますがよろしいですか？", "削除しました。"}, d.Messages)
         End Using
         f.MdiParent.Close()
+        Assert.Empty(Titles())
+    End Sub
+
+    <Fact>
+    Public Sub A_save_that_fails_keeps_the_old_entry_and_reports_no_success()
+        FreshDb()
+        Masters()
+        ' Weather 7 is not in the master, so the combo has no value to save.
+        Sql("insert into t_diary (diary_dt, place_cd, weather_cd, title, kiji, sagyo_flg, bojo_flg) values (@p0, 1, 7, 'Old', '', 0, 0)", #3/10/2026#)
+        Dim f As wf_diary_entry = OpenEntry()
+        f.Query(#3/10/2026#, "1", 1)
+        Using d As New Dialogs
+            f.tb_title0.Text = "New"
+            Click(f, "b_upd")
+            f.cb_weather0.SelectedValue = 1
+            f.tb_maxon0.Text = "-"
+            Click(f, "b_upd")
+            Pump()
+            Assert.Equal(2, d.Messages.Count)
+            Assert.DoesNotContain("更新しました。", d.Messages)
+            Assert.Equal({"Old"}, Titles())
+            f.tb_maxon0.Text = ""
+            f.MdiParent.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Calendar_shows_the_month_of_a_date_set_in_another_year_in_any_culture()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Using c As New MDSCalendar
+                Dim day As New Date(Today.Year - 1, 3, 10)
+                Dim clicked As Date
+                AddHandler c.DateClicked, Sub(x As Date) clicked = x
+                c.SelectedDate = day
+                Dim days = c.pnButtons.Controls.OfType(Of MDSCalendar.CalButton).Where(Function(b) b.Enabled).ToList()
+                Assert.Equal(Enumerable.Range(1, 31).Select(Function(i) New Date(day.Year, 3, i)), days.Select(Function(b) b.ButtonDate))
+                Assert.Equal({day}, days.Where(Function(b) b.Selected).Select(Function(b) b.ButtonDate))
+                Assert.Equal({day, day}, {c.SelectedDate, clicked})
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
@@ -126,7 +176,7 @@ Public Class DiaryTests
                           CallPrivate(f, "tb_maxon0_KeyPress", f.tb_maxon0, e)
                           Return e.Handled
                       End Function
-        Assert.Equal({False, False, False, True, True}, {refused("1", "5"c), refused("12", "."c), refused("12", ChrW(8)), refused("12", "a"c), refused("12.5", "."c)})
+        Assert.Equal({False, False, False, True, True, False}, {refused("1", "5"c), refused("12", "."c), refused("12", ChrW(8)), refused("12", "a"c), refused("12.5", "."c), refused("", "-"c)})
         f.ActiveControl = f.tb_maxon0
         CallPrivate(f, "conKeyPress", f.tb_maxon0, New KeyPressEventArgs(ChrW(13)))
         Assert.Same(f.tb_minon0, f.ActiveControl)

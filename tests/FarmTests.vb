@@ -32,6 +32,15 @@ Public Class FarmTests
                 Assert.Equal("http://example.jp/", farm.url2.Text)
                 Assert.Equal("123", farm.toroku_no.Text)
                 Assert.Equal("taro@example.jp", farm.seica_id.Text)
+
+                ' An insert that fails keeps the saved row and reports no success.
+                Sql("create trigger refuse before insert on m_farm begin select raise(abort, 'refused'); end")
+                Dim n As Integer = d.Messages.Count
+                farm.farm_name.Text = "changed"
+                Click(farm, "b_update")
+                Assert.DoesNotContain("更新しました。", d.Messages.Skip(n))
+                Assert.Equal("山田""農園""", Sql("select farm_name from m_farm"))
+                Sql("drop trigger refuse")
             Finally
                 CloseAll()
             End Try
@@ -84,6 +93,14 @@ Public Class FarmTests
                 d.Files.Enqueue(rtf)
                 Click(qr, "b_opendata")
                 Assert.Equal(text.Replace(vbCrLf, vbLf).TrimEnd(), qr.qr_joho.Text.Replace(vbCrLf, vbLf).TrimEnd())
+
+                ' A file that can't be written says so.
+                Using IO.File.Open(rtf, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                    d.Files.Enqueue(rtf)
+                    Click(qr, "b_savedata")
+                    Pump()
+                End Using
+                Assert.Equal("保存に失敗しました。", d.Messages.Last())
             Finally
                 CloseAll()
             End Try

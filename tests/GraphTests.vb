@@ -53,7 +53,7 @@ Public Class GraphTests
     End Sub
 
     <Fact>
-    Public Sub Export_saves_the_table_as_csv_and_ignores_other_extensions()
+    Public Sub Export_saves_the_table_as_csv_whatever_the_case_of_the_extension()
         FreshDb()
         Sql("insert into m_place (place_cd, place_name) values (1, '畑')")
         Entry(Today, 1, 21.5, 9, 4)
@@ -71,7 +71,7 @@ Public Class GraphTests
                 Click(g, "Button1")
             End Using
             Assert.Equal(Today.ToString("yyyy/MM/dd") & ",21.5,9,4", IO.File.ReadAllText(csv).Trim())
-            Assert.False(IO.File.Exists(upper))
+            Assert.Equal(IO.File.ReadAllText(csv), IO.File.ReadAllText(upper))
         Finally
             CloseAll()
         End Try

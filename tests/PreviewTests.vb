@@ -32,12 +32,14 @@ Public Class PreviewTests
             Assert.True(n > 2)
             Assert.Equal("1", pv.lbl_page.Text)
             Assert.Equal("日誌リスト()", pv.Text)
+            Assert.True(pv.PrintPreviewControl1.Document.DefaultPageSettings.Landscape)
             Click(pv, "cb_previous")
             Key(pv, Keys.F5)
             Assert.Equal({"先頭ページが表示されています。", "先頭ページが表示されています。"}, d.Messages)
             Click(pv, "cb_next")
             Pump(300)
             Assert.Equal("2", pv.lbl_page.Text)
+            Assert.True(pv.PrintPreviewControl1.Document.DefaultPageSettings.Landscape)
             Key(pv, Keys.F8)
             Assert.Equal(CStr(n), pv.lbl_page.Text)
             d.Messages.Clear()
@@ -86,8 +88,10 @@ Public Class PreviewTests
         Using d As New Dialogs
             Dim pv As farm_diary.frm_preview = OpenPreview(d)
             Dim range As String = ""
+            Dim landscape As Boolean
             OnDialog(Function(f) TypeOf Field(f, "owner") Is PrintDialog, Sub(f)
                                                                              Dim pdi As Object = Field(f, "owner")
+                                                                             landscape = DirectCast(pdi, PrintDialog).Document.DefaultPageSettings.Landscape
                                                                              range = DirectCast(Field(pdi, "txtFrom"), TextBox).Text & "-" & DirectCast(Field(pdi, "txtTo"), TextBox).Text
                                                                              DirectCast(Field(pdi, "radio_pages"), RadioButton).Checked = True
                                                                              DirectCast(Field(pdi, "txtFrom"), TextBox).Text = "2"
@@ -96,6 +100,7 @@ Public Class PreviewTests
                                                                          End Sub)
             Key(pv, Keys.F2)
             Assert.Equal("1-" & pv.lbl_totalpage.Text, range)
+            Assert.True(landscape)
             pv.MdiParent.Close()
         End Using
         ' cups-pdf writes the job into $HOME/PDF a few seconds later.

@@ -34,6 +34,22 @@ Public Class ToolTests
                 mdi.MenuItem9.PerformClick()
                 Assert.Equal("バックアップの読込が完了しました。", d.Messages.Last())
                 Assert.Equal("backed up", FarmName())
+
+                ' A backup that can't be read, locked or the .mdb itself, says so.
+                Dim other As String = IO.Path.Combine(Dir, "restore_test.mdk")
+                IO.File.Copy(mdk, other, True)
+                IO.File.Delete(IO.Path.ChangeExtension(other, ".mdb"))
+                Using IO.File.Open(other, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                    d.Files.Enqueue(other)
+                    mdi.MenuItem9.PerformClick()
+                End Using
+                Assert.Equal("読み込みに失敗しました。", d.Messages.Last())
+                IO.File.Copy(mdk, IO.Path.ChangeExtension(other, ".mdb"), True)
+                d.Files.Enqueue(IO.Path.ChangeExtension(other, ".mdb"))
+                d.Answers.Enqueue(DialogResult.No)
+                d.Answers.Enqueue(DialogResult.Yes)
+                mdi.MenuItem9.PerformClick()
+                Assert.Equal("読み込みに失敗しました。", d.Messages.Last())
             Finally
                 CloseAll()
             End Try

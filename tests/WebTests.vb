@@ -6,7 +6,7 @@ Public Class WebTests
     Private Shared Sub Farm()
         FreshDb()
         Sql("update m_farm set url_title1 = '農協', url1 = 'http://ja.example/', url_title2 = '天気', url2 = 'http://tenki.example/', " &
-            "url_title3 = '市場', url3 = 'http://ichiba.example/', seica_id = @p0, seica_pass = @p1 where farm_cd = '001'", "farm@example.jp", "pw123")
+            "url_title3 = '市場', url3 = 'http://ichiba.example/', seica_id = @p0, seica_pass = @p1 where farm_cd = '001'", "farm@example.jp", "pw&1+2")
     End Sub
 
     <Fact>
@@ -16,9 +16,12 @@ Public Class WebTests
             Dim g As farm_diary.ondoglaph = OpenGraph("Button1")
             Assert.Equal(2, g.TabControl1.SelectedIndex)
             Assert.Equal(Login, g.AxWebBrowser1.LocationURL)
-            Assert.Contains("&Email=farm@example.jp&Pass=pw123&", g.AxWebBrowser1.PostText)
+            Assert.Contains("&Email=farm%40example.jp&Pass=pw%261%2B2&", g.AxWebBrowser1.PostText)
             Assert.Equal(Login, g.StatusBarPanel1.Text)
             Assert.Equal(100, g.ProgressBar1.Value)
+            ' The browser reports -1 when a page is done.
+            CallPrivate(g, "axWebBrowser1_ProgressChange", g.AxWebBrowser1, New AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent(-1, 0))
+            Assert.Equal(0, g.ProgressBar1.Value)
         Finally
             CloseAll()
         End Try
