@@ -423,17 +423,13 @@ Public Class wf_diary_entry
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_zenjitu.Click
 
-        ' The current day is saved before the date moves, because Query overwrites the entry
-        ' panel.
-        wf_update()
-
-        ' Setting Value raises ValueChanged, which also runs Query.
+        ' Setting Value raises ValueChanged, which saves the current day before Query overwrites
+        ' the entry panel, and also runs Query.
         Me.dtp_hiduke0.Value = Me.dtp_hiduke0.Value.AddDays(-1)
         Query(Me.dtp_hiduke0.Value, Me.cb_place0.SelectedValue, 1)
     End Sub
 
     Private Sub cb_nextjitu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_nextjitu.Click
-        wf_update()
         Me.dtp_hiduke0.Value = Me.dtp_hiduke0.Value.AddDays(1)
         Query(Me.dtp_hiduke0.Value, Me.cb_place0.SelectedValue, 1)
     End Sub
