@@ -241,10 +241,10 @@ Public Class MDSCalendar
     End Sub
 
     ''' <summary>
-    ''' Handles btnNext.Click, so this moves one month forward. btnNext is disabled in December, so
-    ''' iMonth + 1 never passes 12 and the year does not roll over.
+    ''' btnNext is disabled in December, so iMonth + 1 never passes 12 and the year does not roll
+    ''' over.
     ''' </summary>
-    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         dtSelectedDate = CType("1/1/1900", DateTime)
 
         ShowMonth(CType(iMonth + 1, eMonth), System.Convert.ToInt32(nudYear.Value))
@@ -252,10 +252,9 @@ Public Class MDSCalendar
     End Sub
 
     ''' <summary>
-    ''' Handles btnPrevious.Click, so this moves one month back. btnPrevious is disabled in January,
-    ''' so iMonth - 1 never drops below 1.
+    ''' btnPrevious is disabled in January, so iMonth - 1 never drops below 1.
     ''' </summary>
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
+    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
         dtSelectedDate = CType("1/1/1900", DateTime)
 
         ShowMonth(CType(iMonth - 1, eMonth), System.Convert.ToInt32(nudYear.Value))
@@ -389,10 +388,9 @@ Public Class MDSCalendar
     End Sub
 
     Private Sub clicksound(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim catchhwnd As Integer
         ' SND_MEMORY plays the bytes held in buffer, not a file name. SND_ASYNC returns without
         ' waiting for the sound to finish.
-        catchhwnd = PlaySound(buffer, 0, SND_MEMORY Or SND_ASYNC)
+        PlaySound(buffer, 0, SND_MEMORY Or SND_ASYNC)
     End Sub
 #End Region
 
