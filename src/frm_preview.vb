@@ -62,7 +62,7 @@ Public Class frm_preview
         e.HasMorePages = False
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_export.Click
+    Private Sub cb_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_export.Click
         export()
     End Sub
     Private Sub export()

@@ -421,7 +421,7 @@ Public Class wf_diary_entry
         Query(Me.dtp_hiduke0.Value, Me.cb_place0.SelectedValue, 1)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_zenjitu.Click
+    Private Sub cb_zenjitu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_zenjitu.Click
 
         ' Setting Value raises ValueChanged, which saves the current day before Query overwrites
         ' the entry panel, and also runs Query.
