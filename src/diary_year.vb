@@ -69,7 +69,7 @@ Public Class diary_year
 
     End Function
 
-    Public Function GetYeatList() As ArrayList
+    Public Function GetYearList() As ArrayList
         ' Returns the live list, which is cleared and refilled by each f_get_diaryyear call.
         Return ary_year
     End Function

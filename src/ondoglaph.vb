@@ -331,7 +331,7 @@ Public Class ondoglaph
 
         c_year1.SetDb(db)
         c_year1.f_get_diaryyear()
-        cmb_year1 = c_year1.GetYeatList()
+        cmb_year1 = c_year1.GetYearList()
         Dim celltype1 As New ComboBoxCellType
         Dim str As String()
         ReDim str(cmb_year1.Count - 1)
@@ -346,7 +346,7 @@ Public Class ondoglaph
         FpSpread3.ActiveSheet.Cells(0, 1).CellType = celltype1
         c_year2.SetDb(db)
         c_year2.f_get_diaryyear()
-        cmb_year2 = c_year1.GetYeatList()
+        cmb_year2 = c_year1.GetYearList()
         Dim celltype2 As New ComboBoxCellType
         Dim str2 As String()
         ReDim str2(cmb_year2.Count - 1)

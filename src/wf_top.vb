@@ -419,7 +419,7 @@ Public Class wf_top
     Private Sub CreateYearDddw()
         Me.c_year.SetDb(Me.db)
         Me.c_year.f_get_diaryyear()
-        Me.cmb_year = Me.c_year.GetYeatList
+        Me.cmb_year = Me.c_year.GetYearList
         Dim cell As FarPoint.Win.Spread.CellType.ComboBoxCellType = New FarPoint.Win.Spread.CellType.ComboBoxCellType
         ' With no diary years, this array is empty, and CreateSql then exits without querying.
         Dim itms(Me.cmb_year.Count - 1) As String

@@ -54,11 +54,11 @@ Public Class DbTests
         db.f_dbinfo()
         years.SetDb(db)
         years.f_get_diaryyear()
-        Assert.Equal({CStr(Today.Year - 1), CStr(Today.Year), CStr(Today.Year + 1)}, years.GetYeatList.Cast(Of String))
+        Assert.Equal({CStr(Today.Year - 1), CStr(Today.Year), CStr(Today.Year + 1)}, years.GetYearList.Cast(Of String))
         Entry(#12/31/2023#, 1, "a", "")
         Entry(#1/1/2025#, 1, "b", "")
         years.f_get_diaryyear()
-        Assert.Equal({"2022", "2023", "2024", "2025", "2026"}, years.GetYeatList.Cast(Of String))
+        Assert.Equal({"2022", "2023", "2024", "2025", "2026"}, years.GetYearList.Cast(Of String))
         Assert.Equal("b", Rows("select title from t_diary where year(diary_dt) = 2025 and month(diary_dt) = 1")(0)("title"))
         ' CDate reads date text in the current culture, as the code builds it.
         Dim sql As String = "select title from t_diary where diary_dt between CDate(""" & #12/31/2023# & """) and CDate(""" & #12/31/2024# & """)"
