@@ -116,7 +116,7 @@ Public Class wf_top
 
     Private Sub wf_top_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'スプラッシュスクリーン処理
-        Dim frmSS As Object = New SplashScreen
+        Dim frmSS As New SplashScreen
         frmSS.Show()
         frmSS.Refresh()
         frmSS.SetLabel()
@@ -197,19 +197,19 @@ Public Class wf_top
             where = where & " and ( t_diary.title like """ & moji & """ or t_diary.kiji like """ & moji & """)"
         End If
         sql = Me.originalsql & where & Me.sortsql
-        ' flg 2 lists only the matching entries, without filling in the empty days of a month.
+        ' kbn 2 lists only the matching entries, without filling in the empty days of a month.
         Me.list_kbn = 2
         Call Query(sql, 2)
     End Sub
 
-    Private Sub Query(ByVal sql As String, ByVal flg As Integer)
+    Private Sub Query(ByVal sql As String, ByVal kbn As Integer)
         Dim ds As DataSet = Me.db.GetDataSet(sql, "t_diary")
         Me.FpSpread2_Sheet1.DataSource = ds
         Dim dat1, dat2 As Date
         Dim i As Integer = 0
-        Dim kuni As Integer
-        Dim kuni_s As String
-        If flg = 1 Then
+        Dim placecd As Integer
+        Dim placename As String
+        If kbn = 1 Then
             ' The year cell holds an index into cmb_year, not the year itself, because the combo's
             ' EditorValue is Index.
             dat1 = DateSerial(CInt(Me.cmb_year(CInt(Me.FpSpread1_Sheet1.Cells(0, 1).Value))), CInt(Me.FpSpread1_Sheet1.Cells(0, 3).Value), 1)
@@ -217,12 +217,12 @@ Public Class wf_top
             ' 2024-03-01, and minus one day is 2024-02-29.
             dat2 = DateAdd("d", -1, DateAdd("m", 1, dat1))
             Try
-                kuni = CLng(Me.cmb_cd(CInt(Me.FpSpread1_Sheet1.Cells(0, 6).Value)))
+                placecd = CLng(Me.cmb_cd(CInt(Me.FpSpread1_Sheet1.Cells(0, 6).Value)))
             Catch ex As Exception
                 ' Under Option Strict Off, "000" becomes 0 here.
-                kuni = "000"
+                placecd = "000"
             End Try
-            kuni_s = CType(Me.cmb_name(kuni), String)
+            placename = CType(Me.cmb_name(placecd), String)
             If Me.FpSpread2_Sheet1.RowCount > 0 Then
                 ' Rows come back in date order for one place and one month, so each row is matched
                 ' to one day starting at the 1st. A day with no entry gets a blank row inserted
@@ -233,8 +233,8 @@ Public Class wf_top
                     If dat1 <> Me.FpSpread2_Sheet1.Cells(i, 5).Value Then
                         Me.FpSpread2_Sheet1.AddRows(i, 1)
                         Me.FpSpread2_Sheet1.Cells(i, 5).Value = dat1
-                        Me.FpSpread2_Sheet1.Cells(i, 6).Value = kuni_s
-                        Me.FpSpread2_Sheet1.Cells(i, 7).Value = kuni
+                        Me.FpSpread2_Sheet1.Cells(i, 6).Value = placename
+                        Me.FpSpread2_Sheet1.Cells(i, 7).Value = placecd
                     End If
                     dat1 = DateAdd("d", 1, dat1)
                     i = i + 1
@@ -246,8 +246,8 @@ Public Class wf_top
                 i = Me.FpSpread2_Sheet1.RowCount
                 Me.FpSpread2_Sheet1.AddRows(i, 1)
                 Me.FpSpread2_Sheet1.Cells(i, 5).Value = dat1
-                Me.FpSpread2_Sheet1.Cells(i, 6).Value = kuni_s
-                Me.FpSpread2_Sheet1.Cells(i, 7).Value = kuni
+                Me.FpSpread2_Sheet1.Cells(i, 6).Value = placename
+                Me.FpSpread2_Sheet1.Cells(i, 7).Value = placecd
                 dat1 = DateAdd("d", 1, dat1)
 
             Loop
@@ -310,7 +310,7 @@ Public Class wf_top
                 Case 7
                     bi = "(土)"
             End Select
-            cell.Text = CType(Me.FpSpread2_Sheet1.Cells.Get(i, 5).Value & bi, String)
+            cell.Text = Me.FpSpread2_Sheet1.Cells.Get(i, 5).Value & bi
             With Me.FpSpread2_Sheet1.Cells
                 .Get(i, 0).CellType = cell
             End With
@@ -350,7 +350,7 @@ Public Class wf_top
         End If
         cell.Items = itms
         cell.EditorValue = FarPoint.Win.Spread.CellType.EditorValue.Index
-        cell.AutoSearch = CType(1, FarPoint.Win.AutoSearch)
+        cell.AutoSearch = FarPoint.Win.AutoSearch.SingleCharacter
         Me.FpSpread1.ActiveSheet.Cells(0, 6).CellType = cell
         Try
             ' The combo value is an index into cmb_cd. If place_cd is not in the list, LastIndexOf
@@ -426,7 +426,7 @@ Public Class wf_top
         Me.cmb_year.CopyTo(itms)
         cell.Items = itms
         cell.EditorValue = FarPoint.Win.Spread.CellType.EditorValue.Index
-        cell.AutoSearch = CType(1, FarPoint.Win.AutoSearch)
+        cell.AutoSearch = FarPoint.Win.AutoSearch.SingleCharacter
         Me.FpSpread1.ActiveSheet.Cells(0, 1).CellType = cell
 
         Try
