@@ -14,11 +14,11 @@ Public Class f_mdi
         Dim menu As New f_menu()
         menu.MdiParent = Me
         menu.Show()
-        Dim wf_mdi As New wf_top()
+        Dim wf As New wf_top()
         ' Must follow InitializeComponent, which sets IsMdiContainer; assigning MdiParent to a
         ' form that is not an MDI container throws.
-        wf_mdi.MdiParent = Me
-        wf_mdi.Show()
+        wf.MdiParent = Me
+        wf.Show()
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
@@ -75,13 +75,13 @@ Public Class f_mdi
                     Me.sfd_backup.Filter = "日誌ファイル|*.mdb|すべてのファイル|*.*"
                     Me.sfd_backup.FileName = System.IO.Path.ChangeExtension(backupStr, ".mdb")
                     r = Me.sfd_backup.ShowDialog()
-                    Dim rstoreStr As String
+                    Dim restoreStr As String
                     If r = DialogResult.OK Then
-                        rstoreStr = Me.sfd_backup.FileName
+                        restoreStr = Me.sfd_backup.FileName
                         Try
                             ' Here too the extension is forced to .mdb and an existing file is
                             ' overwritten.
-                            System.IO.File.Copy(backupStr, System.IO.Path.ChangeExtension(rstoreStr, ".mdb"), True)
+                            System.IO.File.Copy(backupStr, System.IO.Path.ChangeExtension(restoreStr, ".mdb"), True)
                         Catch ex As Exception
                             MessageBox.Show("読み込みに失敗しました。")
                         End Try
