@@ -110,7 +110,7 @@ Public Class wf_place
 
         Catch Exc As Exception
             ' Any failure of Rows.Add is reported as the one-new-row limit.
-            MsgBox("新規行は1行しか追加できません。", 64, "")
+            MsgBox("新規行は1行しか追加できません。", MsgBoxStyle.Information, "")
         End Try
 
     End Sub
