@@ -230,8 +230,6 @@ Public Class frm_preview
     Private Sub print()
         Dim pd As New Printing.PrintDocument
 
-
-        pd = New Printing.PrintDocument
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then

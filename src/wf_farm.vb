@@ -216,7 +216,7 @@ Public Class wf_farm
         ' Enter moves focus to the next tab stop, including nested controls, and wraps after the
         ' last one.
         If e.KeyChar = Chr(Keys.Enter) Then
-            Dim Result As Boolean = SelectNextControl(ActiveControl, True, True, True, True)
+            SelectNextControl(ActiveControl, True, True, True, True)
 
             '選択できるコントロールじゃない場合の処理
             typenm = ActiveControl.GetType.Name

@@ -28,8 +28,8 @@ Public Class wf_weather
             MsgBox(exp.Message)
         End Try
 
-        Dim obj As New c_func_fps(FpSpread1)
-        obj.Move_EnterKey(1)
+        Dim fpsFunc As New c_func_fps(FpSpread1)
+        fpsFunc.Move_EnterKey(1)
 
     End Sub
     Public Overrides Sub DbUpdate()
@@ -78,8 +78,6 @@ Public Class wf_weather
     ''' DBNull and Nothing give 0; other values convert late-bound and throw if not numeric.
     ''' </summary>
     Private Function nullzero(ByVal val) As Integer
-        Dim ret As Integer
-
         If IsDBNull(val) Then
             Return (0)
         End If
@@ -87,8 +85,7 @@ Public Class wf_weather
             Return (0)
         End If
 
-        ret = val
-        Return (ret)
+        Return val
     End Function
     Public Overrides Sub DelRow()
         Dim i As Long
