@@ -20,7 +20,7 @@ Public Class ondoglaph
     Dim c_year2 As New diary_year
     Dim cmb_year2 As New ArrayList
     Dim ds As New DataSet
-    Public flg As Boolean = False
+    Public seica_login As Boolean = False
 
     Private Sub ondoglaph_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         db.f_dbinfo()
@@ -46,8 +46,8 @@ Public Class ondoglaph
 
         Call InitGlaph()
         Call UrlSelect()
-        ' With flg set, the login entry is opened at load instead of the second list entry.
-        If flg Then
+        ' With seica_login set, the login entry is opened at load instead of the second list entry.
+        If seica_login Then
             cmb_url.SelectedIndex = 2
         Else
             cmb_url.SelectedIndex = 1
@@ -267,7 +267,6 @@ Public Class ondoglaph
         ' StatusBarPanel2 is owner-drawn. Each repaint fits the progress bar into that panel's
         ' current bounds.
         If e.Panel Is StatusBarPanel2 Then
-            Dim sb As StatusBar = CType(sender, StatusBar)
             Dim r As Rectangle = e.Bounds
             ProgressBar1.SetBounds(r.X, r.Y, r.Width, r.Height)
             StatusBar1.Controls.Add(ProgressBar1)

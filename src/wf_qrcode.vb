@@ -99,7 +99,7 @@ Public Class wf_qrcode
     Private Sub b_saveqr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_saveqr.Click
         Dim strFilePath As String
         Dim strCharInput As String
-        Dim strRtnCode As Integer
+        Dim rtnCode As Integer
         Dim pic_qr As System.IO.FileStream
         '-----------------------------------------------------------------------
         ' ファイル保存用ダイアログから入力したファイル名とパスを取得
@@ -113,9 +113,9 @@ Public Class wf_qrcode
         '-------------------------------------------
         strCharInput = qr_joho.Text
         ' QRコードを作成しビットマップに保存
-        strRtnCode = QR.EncodeData(2, 0, False, -1, 4, strCharInput, strFilePath, True, 255, 255)
+        rtnCode = QR.EncodeData(2, 0, False, -1, 4, strCharInput, strFilePath, True, 255, 255)
         ' エラーリターン
-        If strRtnCode <> 0 Then Exit Sub
+        If rtnCode <> 0 Then Exit Sub
         ' Reached only when EncodeData returned 0; any other code leaves silently, with no message
         ' and no preview.
         Try

@@ -441,7 +441,7 @@ Public Class wf_top
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim wf As New ondoglaph
         wf.MdiParent = Me.MdiParent
-        wf.flg = True
+        wf.seica_login = True
         wf.Show()
         wf.TabControl1.SelectedIndex = 2
     End Sub
