@@ -163,7 +163,7 @@ Public Class wf_diary_entry
                 ' row.
                 For Each r As DataRow In ds.Tables(0).Select
 
-                    dtpa(i).Value = r("diary_dt")
+                    dtpa(i).Value = d(i)
                     cba(i).SelectedValue = r("place_cd")
                     tba(i).Text = r("title")
                     rtba(i).Text = r("kiji")

@@ -87,6 +87,19 @@ Public Class DiaryTests
     End Sub
 
     <Fact>
+    Public Sub Show_keeps_the_saved_entry_of_the_day()
+        FreshDb()
+        Masters()
+        Entry(Today, 1, "Harvest A", "")
+        Dim f As wf_diary_entry = OpenEntry()
+        f.cb_place0.SelectedValue = 1
+        Click(f, "b_query")
+        Assert.Equal("Harvest A", f.tb_title0.Text)
+        Assert.Equal({"Harvest A"}, Titles())
+        f.MdiParent.Close()
+    End Sub
+
+    <Fact>
     Public Sub Delete_asks_and_deletes_only_on_yes()
         FreshDb()
         Masters()
