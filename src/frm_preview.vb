@@ -32,7 +32,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = True
+            pd.DefaultPageSettings.Landscape = False
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -112,7 +112,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = True
+            pd.DefaultPageSettings.Landscape = False
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -138,7 +138,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = True
+            pd.DefaultPageSettings.Landscape = False
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -161,7 +161,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = True
+            pd.DefaultPageSettings.Landscape = False
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -182,7 +182,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = True
+            pd.DefaultPageSettings.Landscape = False
         Else
             pd.DefaultPageSettings.Landscape = False
         End If
@@ -233,7 +233,7 @@ Public Class frm_preview
         'プリンタドキュメントのタイトル設定
         pd.DocumentName = Me.Text
         If FpSpread1.ActiveSheet.PrintInfo.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape Then
-            pd.DefaultPageSettings.Landscape = True
+            pd.DefaultPageSettings.Landscape = False
         Else
             pd.DefaultPageSettings.Landscape = False
         End If

@@ -32,14 +32,12 @@ Public Class PreviewTests
             Assert.True(n > 2)
             Assert.Equal("1", pv.lbl_page.Text)
             Assert.Equal("日誌リスト()", pv.Text)
-            Assert.True(pv.PrintPreviewControl1.Document.DefaultPageSettings.Landscape)
             Click(pv, "cb_previous")
             Key(pv, Keys.F5)
             Assert.Equal({"先頭ページが表示されています。", "先頭ページが表示されています。"}, d.Messages)
             Click(pv, "cb_next")
             Pump(300)
             Assert.Equal("2", pv.lbl_page.Text)
-            Assert.True(pv.PrintPreviewControl1.Document.DefaultPageSettings.Landscape)
             Key(pv, Keys.F8)
             Assert.Equal(CStr(n), pv.lbl_page.Text)
             d.Messages.Clear()
@@ -85,13 +83,13 @@ Public Class PreviewTests
     Public Sub Print_prints_the_chosen_page_range()
         Dim outDir As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim start As Date = Now.AddSeconds(-1)
+        Dim bounds As Rectangle
         Using d As New Dialogs
             Dim pv As farm_diary.frm_preview = OpenPreview(d)
             Dim range As String = ""
-            Dim landscape As Boolean
             OnDialog(Function(f) TypeOf Field(f, "owner") Is PrintDialog, Sub(f)
                                                                              Dim pdi As Object = Field(f, "owner")
-                                                                             landscape = DirectCast(pdi, PrintDialog).Document.DefaultPageSettings.Landscape
+                                                                             AddHandler DirectCast(pdi, PrintDialog).Document.PrintPage, Sub(s, e) bounds = e.PageBounds
                                                                              range = DirectCast(Field(pdi, "txtFrom"), TextBox).Text & "-" & DirectCast(Field(pdi, "txtTo"), TextBox).Text
                                                                              DirectCast(Field(pdi, "radio_pages"), RadioButton).Checked = True
                                                                              DirectCast(Field(pdi, "txtFrom"), TextBox).Text = "2"
@@ -100,7 +98,6 @@ Public Class PreviewTests
                                                                          End Sub)
             Key(pv, Keys.F2)
             Assert.Equal("1-" & pv.lbl_totalpage.Text, range)
-            Assert.True(landscape)
             pv.MdiParent.Close()
         End Using
         ' cups-pdf writes the job into $HOME/PDF a few seconds later.
@@ -114,6 +111,9 @@ Public Class PreviewTests
         Threading.Thread.Sleep(500)
         Dim body As String = System.Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(pdf.FullName))
         Assert.Equal("2", System.Text.RegularExpressions.Regex.Match(body, "/Count (\d+)").Groups(1).Value)
+        ' Each page's paper is the rectangle the page is drawn in (1/100 inch in points).
+        Dim paper As String = String.Format("/MediaBox [0 0 {0} {1}]", Math.Floor(bounds.Width * 0.72), Math.Floor(bounds.Height * 0.72))
+        Assert.Equal({paper, paper}, System.Text.RegularExpressions.Regex.Matches(body, "/MediaBox \[[^\]]*\]").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) m.Value))
     End Sub
 
     <Fact>
