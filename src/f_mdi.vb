@@ -81,6 +81,8 @@ Public Class f_mdi
                         Try
                             ' Here too the extension is forced to .mdb and an existing file is
                             ' overwritten.
+                            ' A file is not copied onto itself: the copy would empty it.
+                            If String.Compare(System.IO.Path.GetFullPath(backupStr), System.IO.Path.GetFullPath(System.IO.Path.ChangeExtension(restoreStr, ".mdb")), True) = 0 Then Throw New System.IO.IOException()
                             System.IO.File.Copy(backupStr, System.IO.Path.ChangeExtension(restoreStr, ".mdb"), True)
                         Catch ex As Exception
                             MessageBox.Show("読み込みに失敗しました。")
@@ -90,6 +92,7 @@ Public Class f_mdi
                 Else
                     If MessageBox.Show("ファイルが上書きされますがよろしいですか？", "", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                         Try
+                            If String.Compare(System.IO.Path.GetFullPath(backupStr), System.IO.Path.GetFullPath(System.IO.Path.ChangeExtension(backupStr, ".mdb")), True) = 0 Then Throw New System.IO.IOException()
                             System.IO.File.Copy(backupStr, System.IO.Path.ChangeExtension(backupStr, ".mdb"), True)
                             MessageBox.Show("バックアップの読込が完了しました。")
                         Catch ex As Exception

@@ -35,7 +35,7 @@ Public Class ToolTests
                 Assert.Equal("バックアップの読込が完了しました。", d.Messages.Last())
                 Assert.Equal("backed up", FarmName())
 
-                ' A backup that can't be read, locked or the .mdb itself, says so.
+                ' A backup that can't be read, locked or the .mdb itself, says so; the .mdb keeps its bytes.
                 Dim other As String = IO.Path.Combine(Dir, "restore_test.mdk")
                 IO.File.Copy(mdk, other, True)
                 IO.File.Delete(IO.Path.ChangeExtension(other, ".mdb"))
@@ -50,6 +50,7 @@ Public Class ToolTests
                 d.Answers.Enqueue(DialogResult.Yes)
                 mdi.MenuItem9.PerformClick()
                 Assert.Equal("読み込みに失敗しました。", d.Messages.Last())
+                Assert.Equal(IO.File.ReadAllBytes(mdk), IO.File.ReadAllBytes(IO.Path.ChangeExtension(other, ".mdb")))
             Finally
                 CloseAll()
             End Try
